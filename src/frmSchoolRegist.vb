@@ -21,7 +21,7 @@ Friend Class frmSchoolRegist
 
         On Error GoTo Form_Load_Error
 
-        Call InitProc(initLoad)
+        Call InitProc(initProcConstants.initLoad)
 
         Exit Sub
 
@@ -52,7 +52,7 @@ Form_Resize_Error:
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
             ' EndProc returns False only when the user answers No, and cancelling keeps the form
             ' open.
-            If EndProc(endExit) = False Then
+            If EndProc(endProcConstants.endExit) = False Then
                 eventArgs.Cancel = True
             End If
         End If
@@ -74,7 +74,7 @@ Form_QueryUnload_Error:
 
         On Error GoTo cmdRegist_Click_Error
         ' The 50-school cap is checked only in new mode.
-        If GetActionMode() = actNew Then
+        If GetActionMode() = actionConstants.actNew Then
 
             ' The count of the list returned for "*" is what the cap is measured against.
             chkSchool = g_schoolList.FindBySchoolNo("*")
@@ -149,9 +149,9 @@ Form_QueryUnload_Error:
 
 		Call SetSchoolScreen(errTemp)
 
-		Call SetActionMode(actNew)
+		Call SetActionMode(actionConstants.actNew)
 		
-		Call InitProc(initLoad)
+		Call InitProc(initProcConstants.initLoad)
 		
 		Call TopFocus(m_tabOrder)
 
@@ -169,7 +169,7 @@ cmdRegist_Click_Error:
 		
 		On Error GoTo cmdClose_Click_Error
 
-        EndProc(endExit)
+        EndProc(endProcConstants.endExit)
 
         Exit Sub
 		
@@ -183,7 +183,7 @@ cmdClose_Click_Error:
 		
 		On Error GoTo mnuClose_Click_Error
 
-        EndProc(endExit)
+        EndProc(endProcConstants.endExit)
 
         Exit Sub
 
@@ -194,7 +194,7 @@ mnuClose_Click_Error:
 	
 	Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
         On Error GoTo mnuExit_Click_Error
-        EndProc(endQuit)
+        EndProc(endProcConstants.endQuit)
         Exit Sub
 
 mnuExit_Click_Error:
@@ -248,7 +248,7 @@ mnuPaste_Click_Error:
 		
 		On Error GoTo mnuClear_Click_Error
 		
-		Call InitProc(initClear)
+		Call InitProc(initProcConstants.initClear)
 		
 		Call TopFocus(m_tabOrder)
 		
@@ -633,18 +633,18 @@ Control_KeyDown_Error:
 		'画面制御情報の設定
 		m_screen = g_schoolScreen.Clone
 		
-		If initMode = initLoad Then Call SetEvent()
+		If initMode = initProcConstants.initLoad Then Call SetEvent()
 		
 		' Both action-mode branches are identical. The choice depends only on initMode: initClear
 		' goes to InitNewScreen, and initLoad goes to InitEditScreen.
-		If GetActionMode() = actNew Then
-			If initMode = initClear Then
+		If GetActionMode() = actionConstants.actNew Then
+			If initMode = initProcConstants.initClear Then
 				Call InitNewScreen(Me, m_screen, ToolTip1)
 			Else
 				Call InitEditScreen(Me, m_screen, ToolTip1)
 			End If
 		Else
-			If initMode = initClear Then
+			If initMode = initProcConstants.initClear Then
 				Call InitNewScreen(Me, m_screen, ToolTip1)
 			Else
 				Call InitEditScreen(Me, m_screen, ToolTip1)
@@ -672,7 +672,7 @@ Control_KeyDown_Error:
 		
 		Dim rc As Integer
 		
-		If endMode = endExit Then
+		If endMode = endProcConstants.endExit Then
 			If IsScreenChange = True Then
                 rc = CallUserMsg("UC_CANCEL_RECORD", "", "", "")
 
@@ -839,7 +839,7 @@ Validate_Renamed_Exit:
 		crtSchool.schoolSign = GetItemValue(m_screen, "chkSchoolSign")
 		
 		' The version is stamped only on new records.
-		If GetActionMode() = actNew Then
+		If GetActionMode() = actionConstants.actNew Then
 			crtSchool.version = GetAppVersion1
 		End If
 		

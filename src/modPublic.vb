@@ -87,6 +87,37 @@ Module modPublic
         cmpError = 9         '不正な値
     End Enum
 
+    '時点比較区分の定数
+    Enum CompareGymdConstants
+        compareGE = 0       '前（同一は不可）
+        compareLE = 1       '以前（同一も可）
+    End Enum
+
+    'エラー番号定数
+    Enum errConstants
+        errExist = 9999     '既に存在する
+    End Enum
+
+    'ドライブ種別（GetDriveType）
+    Enum API_DriveType
+        DRIVE_UNKNOWN = 0
+        DRIVE_REMOVABLE = 2
+        DRIVE_FIXED = 3
+        DRIVE_CDROM = 5
+    End Enum
+
+    'エラーモード（SetErrorMode）
+    Enum API_ErrorMode
+        SEM_NORMAL = 0
+        SEM_FAILCRITICALERRORS = 1
+    End Enum
+
+    'エラーコード（Err.LastDllError）
+    Enum API_ErrorCode
+        ERROR_NOT_READY = 21
+        ERROR_GEN_FAILURE = 31
+    End Enum
+
     'データファイルのパス
     Public Const DIR_PATH_TABLE As String = "data"
     ''' <summary>

@@ -245,7 +245,7 @@ Module modTimeUtility
         ' DateSerial(2020, 3, 0), which is 2/29, so the result is 29. For mm 12, month 13 rolls
         ' into January of the next year, giving 31.
         wMonth = DateSerial(CShort(wYear), CShort(mm) + 1, 0)
-        GetLastDay = Day(wMonth)
+        GetLastDay = Microsoft.VisualBasic.DateAndTime.Day(wMonth)
     End Function
 
     Public Function GetSeirekiYear(g As String, yy As String) As String
