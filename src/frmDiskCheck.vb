@@ -1136,7 +1136,7 @@ EX_EXIT:
             .Columns.Clear()
 
             ' 行のスタイル設定
-            .RowTemplate.Height = TwipsToPixelsY(235, Me)
+            .RowTemplate.Height = TwipsToPixelsY(240, Me)  ' 16px未満の行ではMonoが文字を描かない
 
             ' 列ヘッダー表示
             .ColumnHeadersVisible = True

@@ -107,7 +107,7 @@ Partial Friend Class frmDiskList
 			.Rows.Clear()
 			.Columns.Clear()
 			'行の高さを指定する
-			.RowTemplate.Height = modCommonUtility.TwipsToPixelsY(218, Me)
+			.RowTemplate.Height = modCommonUtility.TwipsToPixelsY(240, Me)  ' 16px未満の行ではMonoが文字を描かない
 			.ColumnHeadersVisible = True
 			' The header height and row-header width set further down hold only because their size
 			' modes are set to DisableResizing first. In an auto-size mode, the assigned value

@@ -584,6 +584,7 @@ ErrorHandler:
             ' Copies are assigned so that later edits to the globals cannot alter the snapshots.
             g_memberList = m_tmpMemberList.CopyArrayList()
             g_syutokuList = m_tmpSyutokuList.CopyArrayList()
+            Call ResetTableChange()
         End If
 
         ' endExit closes only this form and releases its state. Any other mode quits the
@@ -685,7 +686,7 @@ ErrorHandler:
             .Enabled = True
             .Rows.Clear()
             .Columns.Clear()
-            .RowTemplate.Height = TwipsToPixelsY(218, Me)
+            .RowTemplate.Height = TwipsToPixelsY(240, Me)  ' 16px未満の行ではMonoが文字を描かない
             .ColumnHeadersVisible = True
             .AutoSize = False
 

@@ -877,6 +877,7 @@ LABEL_SYS_ERR_VB:
 			
 			'取消の時は、もとに戻しておく
 			g_schoolList = m_tmpSchoolList.CopyArrayList
+			Call ResetTableChange()
 		End If
 		
 		' endExit releases this form's lists and closes only this form; any other mode quits the
@@ -1036,7 +1037,7 @@ LABEL_SYS_ERR_VB:
 			.Rows.Clear()
 			.Columns.Clear()
 			
-			Me.msgSchoolList.RowTemplate.Height = TwipsToPixelsY(218, Me)
+			Me.msgSchoolList.RowTemplate.Height = TwipsToPixelsY(240, Me)  ' 16px未満の行ではMonoが文字を描かない
 
 			.ColumnHeadersVisible = True
 			.AutoSize = False

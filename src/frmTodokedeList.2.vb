@@ -280,6 +280,7 @@ ErrorHandler:
 				g_housyuList = m_tmpHousyuList.CopyArrayList()
 				g_kisoList = m_tmpKisoList.CopyArrayList()
 				g_syoyoList = m_tmpSyoyoList.CopyArrayList()
+				Call ResetTableChange()
 			End If
 		End If
 		

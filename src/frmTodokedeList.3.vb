@@ -27,7 +27,7 @@ Partial Friend Class frmTodokedeList
         ' Must come after Rows.Clear and before RowCount, because the template height applies only
         ' to rows created from now on, so every row added below gets it. A twip is 1/1440 inch, so
         ' at 96 DPI 15 twips make one pixel. 218 twips is about 14.5, which CInt rounds to 15.
-        dgeScreen.RowTemplate.Height = CInt(TwipsToPixelsY(218, Me))
+        dgeScreen.RowTemplate.Height = CInt(TwipsToPixelsY(240, Me))  ' 16px未満の行ではMonoが文字を描かない
 
         dgeScreen.ColumnHeadersVisible = True
 

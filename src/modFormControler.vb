@@ -33,8 +33,11 @@ Module modFormControler
     ' 戻り値    :
     '===========================================================================
     Sub FrmClose(ByRef frmObj As Form)
-        frmObj.Dispose()
+        ' Closing before disposing ends ShowDialog and enables the owner again. Close raises the
+        ' form's FormClosing once more, so its changes are settled first.
+        Call ResetScreenChange()
         frmObj.Close()
+        frmObj.Dispose()
     End Sub
 
     '===========================================================================
