@@ -39,4 +39,16 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub HelpPointsAtACompiledHelpFileBesideTheProgram()
+        TestTables.LoadAsMain()
+        Dim helpPath As String = g_helpProvider.HelpNamespace.Replace("\", "/")
+        Assert.Equal(IO.Path.Combine(Application.StartupPath, "HELP.chm"), helpPath)
+        Dim header(3) As Byte
+        Using f As IO.FileStream = IO.File.OpenRead(helpPath)
+            f.Read(header, 0, 4)
+        End Using
+        Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(header))
+    End Sub
+
 End Class
