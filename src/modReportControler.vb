@@ -201,7 +201,7 @@ Module modReportControler
                     DirectCast(g_reportData.Item(i), String())
             xlSheet.Range("F" & rowNo).value = reportList(0)
             xlSheet.Range("M" & rowNo).value = reportList(1)
-            xlSheet.Range("AD" & rowNo).value = String.Format("{0:#,0}", reportList(2))
+            xlSheet.Range("AD" & rowNo).value = String.Format("{0:#,0}", CLng(reportList(2)))
 
             ' 代表校を印字
             If Not IsNullStr(reportList(3)) Then
@@ -214,7 +214,7 @@ Module modReportControler
         Next
 
         xlSheet.Range("AD" & 41 + ftrPageCnt2).value =
-                    String.Format("{0:#,0}", g_reportData.Item(g_reportData.Count - 2))
+                    String.Format("{0:#,0}", CLng(g_reportData.Item(g_reportData.Count - 2)))
 
         ' 送付状の数をセット
         xlSheet.Range("L" & 43 + ftrPageCnt2).value = "1"
@@ -671,7 +671,7 @@ Cancel:
 
             ' Column 1 of the category table holds the code matched against listRow(0), and column
             ' 0 holds the text printed for it.
-            For i = 1 To categoryTable.Length
+            For i = 1 To UBound(categoryTable, 1) + 1
                 If listRow(0) = categoryTable(i - 1, 1) Then
                     Exit For
                 End If
