@@ -25,6 +25,8 @@ Module modFormControler
         ' with frmOwner as its owner.
         frmTarger.ShowInTaskbar = False
         frmTarger.ShowDialog(frmOwner)
+        ' Mono does not always enable the owner again when the modal form closes.
+        frmOwner.Enabled = True
     End Sub
 
     '===========================================================================

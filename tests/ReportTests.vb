@@ -1,0 +1,57 @@
+Option Strict Off
+
+Imports System.IO
+Imports NPOI.HSSF.UserModel
+
+Public Class ReportTests
+
+    Private ReadOnly m_outDir As String = Path.Combine(Path.GetTempPath(), "ixnevo-reports")
+
+    Public Sub New()
+        If Directory.Exists(m_outDir) Then Directory.Delete(m_outDir, True)
+        Directory.CreateDirectory(m_outDir)
+    End Sub
+
+    '画面を開き、印刷してから閉じる。保存された帳票の Sheet1 を返す
+    Private Function PrintFrom(screen As Form, print As Button, close As Button, ByRef answered As List(Of String)) As ISheet
+        Using owner As New frmMain, answers As New Dialogs
+            answers.SaveFolder = m_outDir
+            owner.Show()
+            answers.Steps.Enqueue(Sub() print.PerformClick())
+            answers.Steps.Enqueue(Sub() close.PerformClick())
+            Forward(screen, owner)
+            owner.Hide()
+            answered = answers.Answered
+        End Using
+        Dim files As String() = Directory.GetFiles(m_outDir, "*.xls")
+        Assert.Single(files)
+        Using stream As New FileStream(files(0), FileMode.Open, FileAccess.Read)
+            Return New HSSFWorkbook(stream).GetSheet("Sheet1")
+        End Using
+    End Function
+
+    Private Shared Function Text(sheet As ISheet, address As String) As String
+        Dim ref As New NPOI.SS.Util.CellReference(address)
+        Return sheet.GetRow(ref.Row).GetCell(ref.Col).ToString()
+    End Function
+
+    <Fact>
+    Public Sub SchoolListIsSavedAsAnExcelList()
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1"), TestTables.SchoolLine("13B0002", "0")})
+        TestTables.LoadAsMain()
+        Dim list As frmSchoolList = My.Forms.frmSchoolList
+        Dim answered As List(Of String) = Nothing
+        Dim sheet As ISheet = PrintFrom(list, list.cmdPrint, list.cmdCancel, answered)
+
+        Assert.Contains("file:学校情報一覧.xls", answered)
+        Assert.Equal("学校記号番号", Text(sheet, "A1"))
+        Assert.Equal("13B0001", Text(sheet, "A2"))
+        Assert.Equal("13B0002", Text(sheet, "A3"))
+        Assert.Equal("東京都千代田区一ツ橋1-1", Text(sheet, "H2"))
+        Assert.Equal("件数：2件", Text(sheet, "H6"))
+        Assert.Equal("@", sheet.GetRow(1).GetCell(0).CellStyle.GetDataFormatString())
+        Assert.Contains("代表校学校記号番号：13B0001", sheet.Header.Left)
+        Assert.True(sheet.PrintSetup.Landscape)
+    End Sub
+
+End Class
