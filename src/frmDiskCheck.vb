@@ -2428,9 +2428,9 @@ EX_EXIT:
         ' 加入者を一意
 
         If Not errorData.IsError_Renamed() Then
-            ' A member is identified by fields 1, 2, 4 and 7 joined. ContainsValue scans every
+            ' A member is identified by fields 1, 2, 4 and 6 joined. ContainsValue scans every
             ' value in keyTable, which holds members from all blocks in the file.
-            Dim keyStr As String = m_recScreen(1).value + m_recScreen(2).value + m_recScreen(4).value + m_recScreen(7).value
+            Dim keyStr As String = m_recScreen(1).value + m_recScreen(2).value + m_recScreen(4).value + m_recScreen(6).value
 
             If keyTable.ContainsValue(keyStr) Then
                 errorData.SetErrorMsg("VC_ALREADY_KEY_EXIST", _

@@ -405,14 +405,14 @@ ExitFunction:
 
             If .ShowDialog() = DialogResult.OK Then
                 Do
-                    ' Re-shows the dialog until the chosen path ends with "\" plus the required
-                    ' file name, compared case-insensitively, so only the folder can change.
-                    If StrComp("\" & fileName, Right(.FileName, Len(fileName) + 1), CompareMethod.Text) <> 0 Then
+                    ' Re-shows the dialog until the chosen file's name is the required file name,
+                    ' compared case-insensitively, so only the folder can change. Cancel creates nothing.
+                    If StrComp(fileName, System.IO.Path.GetFileName(.FileName), CompareMethod.Text) <> 0 Then
                         okNg = modMessageControler.CallUserMsg("UC_INVALID_FILENAME", _
                                                             "「" & fileName & "」")
-                        .ShowDialog()
+                        If .ShowDialog() <> DialogResult.OK Then Return False
                     End If
-                Loop While StrComp("\" & fileName, Right(.FileName, Len(fileName) + 1), CompareMethod.Text) <> 0
+                Loop While StrComp(fileName, System.IO.Path.GetFileName(.FileName), CompareMethod.Text) <> 0
                 selectFileName = .FileName
                 result = True
             Else

@@ -471,5 +471,9 @@ Module modItemControler
                     cboObj.Items.Add(New ItemData(d.Name(0) + "：CD-ROMドライブ", CInt("2")))
             End Select
         Next d
+        ' ドライブ名のフォルダ（"E:" など、媒体の代わり）もリムーバブルデバイスとする
+        For Each dirName As String In System.IO.Directory.GetDirectories(".", "?:")
+            cboObj.Items.Add(New ItemData(System.IO.Path.GetFileName(dirName)(0) + "：リムーバブルデバイス", CInt("2")))
+        Next dirName
     End Sub
 End Module
