@@ -47,7 +47,7 @@ Public Class ReportTests
         Assert.Equal("学校記号番号", Text(sheet, "A1"))
         Assert.Equal("13B0001", Text(sheet, "A2"))
         Assert.Equal("13B0002", Text(sheet, "A3"))
-        Assert.Equal("東京都千代田区一ツ橋1-1", Text(sheet, "H2"))
+        Assert.Equal("東京都千代田区一ツ橋１番", Text(sheet, "H2"))
         Assert.Equal("件数：2件", Text(sheet, "H6"))
         Assert.Equal("@", sheet.GetRow(1).GetCell(0).CellStyle.GetDataFormatString())
         Assert.Contains("代表校学校記号番号：13B0001", sheet.Header.Left)

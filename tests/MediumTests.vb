@@ -1,0 +1,124 @@
+Option Strict Off
+
+Imports System.IO
+
+Public Class MediumTests
+
+    Private ReadOnly m_outDir As String = Path.Combine(Path.GetTempPath(), "ixnevo-medium")
+    Private ReadOnly m_drive As String = Path.Combine(Environment.CurrentDirectory, "E:")
+
+    Public Sub New()
+        For Each folder As String In {m_outDir, m_drive}
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Next
+        Directory.CreateDirectory(m_outDir)
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ")})
+        TestTables.LoadAsMain()
+    End Sub
+
+    '媒体作成：選択 → 一覧表示 → 作成 を画面の操作どおりに行う
+    Private Function CreateMedium(saveFolder As String) As List(Of String)
+        Using owner As New frmMain, answers As New Dialogs
+            answers.SaveFolder = saveFolder
+            owner.Show()
+            Dim list As frmDiskList = My.Forms.frmDiskList
+            answers.Steps.Enqueue(Sub() list.cmdSelect.PerformClick())
+            answers.Steps.Enqueue(Sub()
+                                      My.Forms.frmDiskSchoolSelect._cmdMove_0.PerformClick()
+                                      My.Forms.frmDiskSchoolSelect.cmdSelect.PerformClick()
+                                  End Sub)
+            answers.Steps.Enqueue(Sub()
+                                      list.cboIdoCode.SelectedIndex = 0
+                                      list.lstGetYMD.SelectedIndex = 0
+                                      list.cboCreateKubun.SelectedIndex = 0
+                                      list.cmdList.PerformClick()
+                                  End Sub)
+            answers.Steps.Enqueue(Sub() list.cmdCreate.PerformClick())
+            answers.Steps.Enqueue(Sub() list.cmdClose.PerformClick())
+            Forward(list, owner)
+            owner.Hide()
+            Return answers.Answered
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub CreatingTheAcquisitionMediumWritesItsBlocksAndStampsTheRecord()
+        Dim answered As List(Of String) = CreateMedium(m_outDir)
+
+        Assert.Contains("file:SYUTOKU.CSV", answered)
+        Dim lines As String() = File.ReadAllLines(Path.Combine(m_outDir, "SYUTOKU.CSV"))
+        Assert.Equal(4, lines.Length)
+        Assert.Equal("10000,13B0001,1000000", lines(0))
+        Assert.StartsWith("20000,13B0001,2,ｻﾝﾌﾟﾙｶﾞﾂｺｳ,ﾔﾏﾀﾞ ﾀﾛｳ,5081201,", lines(1))
+        Assert.StartsWith("21010,13B0001,ﾃｽﾄ ﾊﾅｺ,試験　花子,4100520,2,5081201,", lines(2))
+        Assert.Equal("99999,1", lines(3))
+        Dim created As String = g_syutokuList.Item(1).createGymd
+        Assert.Matches("^5\d{6}$", created)
+        Assert.Contains("," & created & ",", File.ReadAllText(Path.Combine(TestTables.DataDir, "SyutokuTable.dat")))
+    End Sub
+
+    <Fact>
+    Public Sub CancellingTheSaveDialogCreatesNothing()
+        Dim answered As List(Of String) = CreateMedium(Nothing)
+
+        Assert.Contains("file:SYUTOKU.CSV", answered)
+        Assert.Empty(Directory.GetFiles(m_outDir))
+        Assert.True(String.IsNullOrEmpty(g_syutokuList.Item(1).createGymd))
+    End Sub
+
+    '媒体チェック：E: を選んでチェックする
+    Private Function CheckMedium(ByRef errorRows As List(Of String)) As frmDiskCheck
+        Dim check As frmDiskCheck = My.Forms.frmDiskCheck
+        Dim rows As New List(Of String)
+        Dim sendEnabled As Boolean
+        Using owner As New frmMain, answers As New Dialogs
+            owner.Show()
+            answers.Steps.Enqueue(Sub()
+                                      check.cboDrive.SelectedIndex = check.cboDrive.FindString("E")
+                                      check.cmdCheck.PerformClick()
+                                  End Sub)
+            answers.Steps.Enqueue(Sub()
+                                      For Each row As DataGridViewRow In check.msgErrorList.Rows
+                                          If row.Cells(1).Value IsNot Nothing AndAlso CStr(row.Cells(1).Value) <> "" Then
+                                              rows.Add(row.Cells(1).Value & ":" & row.Cells(3).Value)
+                                          End If
+                                      Next
+                                      sendEnabled = check.cmdSend.Enabled
+                                      check.cmdClose.PerformClick()
+                                  End Sub)
+            Forward(check, owner)
+            owner.Hide()
+        End Using
+        errorRows = rows
+        Return If(sendEnabled, check, Nothing)
+    End Function
+
+    <Fact>
+    Public Sub CheckingTheMediumPassesTheFileTheProgramMadeAndListsAMistake()
+        CreateMedium(m_outDir)
+        Directory.CreateDirectory(m_drive)
+        Dim made As String() = File.ReadAllLines(Path.Combine(m_outDir, "SYUTOKU.CSV"))
+        File.WriteAllLines(Path.Combine(m_drive, "SYUTOKU.CSV"), made)
+        Dim errorRows As List(Of String) = Nothing
+
+        Assert.NotNull(CheckMedium(errorRows))
+        Assert.Empty(errorRows)
+
+        ' 性別 3 は誤り：3 行目だけがエラーになり、送付状は押せない
+        made(2) = made(2).Replace(",4100520,2,", ",4100520,3,")
+        File.WriteAllLines(Path.Combine(m_drive, "SYUTOKU.CSV"), made)
+        Assert.Null(CheckMedium(errorRows))
+        Assert.Single(errorRows)
+        Assert.StartsWith("3:", errorRows(0))
+
+        ' 同じ加入者（学校・カナ氏名・生年月日・取得年月日が同じ）が二度：基本給が違っても 4 行目がエラー
+        Dim twice As New List(Of String)(File.ReadAllLines(Path.Combine(m_outDir, "SYUTOKU.CSV")))
+        twice.Insert(3, twice(2).Replace(",250000,0,10000,260000,", ",260000,0,10000,270000,"))
+        twice(4) = "99999,2"
+        File.WriteAllLines(Path.Combine(m_drive, "SYUTOKU.CSV"), twice)
+        Assert.Null(CheckMedium(errorRows))
+        Assert.Single(errorRows)
+        Assert.StartsWith("4:", errorRows(0))
+    End Sub
+
+End Class
