@@ -676,39 +676,26 @@ ErrorHandler:
     '************************************************************************************************
     Public Function IsLimitTodokedeNentuki(ByVal g As String, ByVal yy As String, ByVal mm As String) As Boolean
 
-        '当日
-        Dim nowYear As Double = CurrentJapaneseYear()
+        '当日（年は西暦で比べる）
+        Dim nowYear As Double = Date.Now.Year
         ' Year and month are compared as separate numbers here, not as Date values.
         Dim nowMonth As Double = Date.Now.Month
 
         Dim reqDateYear As Double
         Dim reqDateMonth As Double
 
-
-        '請求データの元号が平成である場合1年のズレを考慮しチェックを行わない
-        If g = "4" Then
-            reqDateYear = CDbl(yy)
-            reqDateMonth = CDbl(mm)
-            ' For era code 4, a request from the previous year is rejected unless its month is
-            ' after the current month, and anything older is rejected. With current year 19 and
-            ' month 6, 18/06 gives False, 18/07 gives True and 17/12 gives False. The current year
-            ' or later always gives True.
-            If reqDateYear = nowYear - 1 And reqDateMonth <= nowMonth Then
-                IsLimitTodokedeNentuki = False
-            ElseIf reqDateYear < nowYear - 1 Then
-                IsLimitTodokedeNentuki = False
-            Else
-                IsLimitTodokedeNentuki = True
-            End If
+        reqDateYear = CDbl(Left(ToSeireki(g, yy, mm, "01"), 4))
+        reqDateMonth = CDbl(mm)
+        ' A request from the previous year is rejected unless its month is after the current
+        ' month, and anything older is rejected, in any era. With the current date 2026/06,
+        ' 2025/06 gives False, 2025/07 gives True and 2024/12 gives False. The current year or
+        ' later always gives True.
+        If reqDateYear = nowYear - 1 And reqDateMonth <= nowMonth Then
+            IsLimitTodokedeNentuki = False
+        ElseIf reqDateYear < nowYear - 1 Then
+            IsLimitTodokedeNentuki = False
         Else
-            '平成以外の場合確認
-            If CShort(g) > 4 Then
-                ' Era codes numerically above 4 always pass and lower ones always fail. A
-                ' non-numeric g makes CShort throw.
-                IsLimitTodokedeNentuki = True
-            Else
-                IsLimitTodokedeNentuki = False
-            End If
+            IsLimitTodokedeNentuki = True
         End If
 
     End Function

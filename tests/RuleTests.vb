@@ -1,0 +1,15 @@
+Option Strict Off
+
+Public Class RuleTests
+
+    '賞与の対象年月：前年の当月以前と、それより前は媒体で報告できない（元号によらず）
+    <Fact>
+    Public Sub BonusPeriodRejectsMonthsAYearOldInEveryEra()
+        Dim reiwa As Func(Of Integer, String) = Function(year) (year - 2018).ToString("00")
+        Assert.True(IsLimitTodokedeNentuki("5", reiwa(Date.Now.Year), "01"))
+        Assert.False(IsLimitTodokedeNentuki("5", reiwa(Date.Now.Year - 1), Date.Now.Month.ToString("00")))
+        Assert.False(IsLimitTodokedeNentuki("5", reiwa(Date.Now.Year - 2), "12"))
+        Assert.False(IsLimitTodokedeNentuki("4", "30", "12"))
+    End Sub
+
+End Class
