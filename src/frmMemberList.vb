@@ -539,8 +539,11 @@ ErrorHandler:
         Call SetInitRun()
 
         ' These snapshots are the restore point for a later discard in EndProc.
-        m_tmpMemberList = g_memberList.CopyArrayList()
-        m_tmpSyutokuList = g_syutokuList.CopyArrayList()
+        ' A clear keeps the snapshot, so cancel still reverts edits that were never saved.
+        If initMode = initProcConstants.initLoad Then
+            m_tmpMemberList = g_memberList.CopyArrayList()
+            m_tmpSyutokuList = g_syutokuList.CopyArrayList()
+        End If
 
         m_screen = g_memberListScreen.Clone()
 
@@ -554,7 +557,7 @@ ErrorHandler:
 
         Call InitNewScreen(Me, m_screen, ToolTip1)
 
-        Call ResetTableChange()
+        If initMode = initProcConstants.initLoad Then Call ResetTableChange()
 
         Call SetTabOrder()
 

@@ -132,6 +132,8 @@ ErrorHandler:
 				' from a new clsMemberRecord.
 				record.schoolNo = IxneVo.g_keyMemberScreen.schoolNo
 				Call IxneVo.SetMemberScreen(record)
+				' The next entry is a new member, not the acquisition record just registered.
+				lblSyutokuKey.Text = ""
 				' The mode is set to new before InitProc, so InitProc takes the InitNewScreen
 				' branch.
 				Call IxneVo.SetActionMode(IxneVo.actionConstants.actNew)

@@ -236,10 +236,13 @@ ErrorHandler:
 		
 		' Snapshot of the four shared lists taken when the screen opens. Edits go straight to the
 		' g_ lists, and EndProc copies this snapshot back when the user discards them.
-		m_tmpSyutokuList = g_syutokuList.CopyArrayList()
-		m_tmpHousyuList = g_housyuList.CopyArrayList()
-		m_tmpKisoList = g_kisoList.CopyArrayList()
-		m_tmpSyoyoList = g_syoyoList.CopyArrayList()
+		' A clear keeps the snapshot, so cancel still reverts edits that were never saved.
+		If initMode = initProcConstants.initLoad Then
+			m_tmpSyutokuList = g_syutokuList.CopyArrayList()
+			m_tmpHousyuList = g_housyuList.CopyArrayList()
+			m_tmpKisoList = g_kisoList.CopyArrayList()
+			m_tmpSyoyoList = g_syoyoList.CopyArrayList()
+		End If
 		
 		m_screen = g_todokedeListScreen.Clone()
 		
@@ -251,7 +254,7 @@ ErrorHandler:
 		
 		Call SetCombo()
 		Call InitNewScreen(Me, m_screen, ToolTip1)
-		Call ResetTableChange()
+		If initMode = initProcConstants.initLoad Then Call ResetTableChange()
 		Call SetTabOrder()
 		
 		Call SetMenu(Me)
