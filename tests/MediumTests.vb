@@ -48,9 +48,9 @@ Public Class MediumTests
         Assert.Contains("file:SYUTOKU.CSV", answered)
         Dim lines As String() = File.ReadAllLines(Path.Combine(m_outDir, "SYUTOKU.CSV"))
         Assert.Equal(4, lines.Length)
-        Assert.Equal("10000,13B0001,1000000", lines(0))
-        Assert.StartsWith("20000,13B0001,2,ｻﾝﾌﾟﾙｶﾞﾂｺｳ,ﾔﾏﾀﾞ ﾀﾛｳ,5081201,", lines(1))
-        Assert.StartsWith("21010,13B0001,ﾃｽﾄ ﾊﾅｺ,試験　花子,4100520,2,5081201,", lines(2))
+        Assert.Equal("10000,13B0001," & GetAppVersion1(), lines(0))
+        Assert.StartsWith("20000,13B0001,2,ｻﾝﾌﾟﾙｶﾞﾂｺｳ,ﾔﾏﾀﾞ ﾀﾛｳ," & TestTables.FirstOfThisMonth & ",", lines(1))
+        Assert.StartsWith("21010,13B0001,ﾃｽﾄ ﾊﾅｺ,試験　花子,4100520,2," & TestTables.FirstOfThisMonth & ",", lines(2))
         Assert.Equal("99999,1", lines(3))
         Dim created As String = g_syutokuList.Item(1).createGymd
         Assert.Matches("^5\d{6}$", created)

@@ -13,10 +13,11 @@ Public Class ReportTests
     End Sub
 
     '画面を開き、印刷してから閉じる。保存された帳票の Sheet1 を返す
-    Private Function PrintFrom(screen As Form, print As Button, close As Button, ByRef answered As List(Of String)) As ISheet
+    Private Function PrintFrom(screen As Form, prepare As Action, print As Button, close As Button, ByRef answered As List(Of String)) As ISheet
         Using owner As New frmMain, answers As New Dialogs
             answers.SaveFolder = m_outDir
             owner.Show()
+            If prepare IsNot Nothing Then answers.Steps.Enqueue(prepare)
             answers.Steps.Enqueue(Sub() print.PerformClick())
             answers.Steps.Enqueue(Sub() close.PerformClick())
             Forward(screen, owner)
@@ -41,7 +42,7 @@ Public Class ReportTests
         TestTables.LoadAsMain()
         Dim list As frmSchoolList = My.Forms.frmSchoolList
         Dim answered As List(Of String) = Nothing
-        Dim sheet As ISheet = PrintFrom(list, list.cmdPrint, list.cmdCancel, answered)
+        Dim sheet As ISheet = PrintFrom(list, Nothing, list.cmdPrint, list.cmdCancel, answered)
 
         Assert.Contains("file:学校情報一覧.xls", answered)
         Assert.Equal("学校記号番号", Text(sheet, "A1"))
@@ -52,6 +53,50 @@ Public Class ReportTests
         Assert.Equal("@", sheet.GetRow(1).GetCell(0).CellStyle.GetDataFormatString())
         Assert.Contains("代表校学校記号番号：13B0001", sheet.Header.Left)
         Assert.True(sheet.PrintSetup.Landscape)
+    End Sub
+
+    <Fact>
+    Public Sub MemberListIsSavedAsAnExcelList()
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, Nothing, True)
+        TestTables.LoadAsMain()
+        Dim list As frmMemberList = My.Forms.frmMemberList
+        Dim answered As List(Of String) = Nothing
+        Dim sheet As ISheet = PrintFrom(list, Sub()
+                                                  list.cboSchoolNo.SelectedIndex = 0
+                                                  list.cmdList.PerformClick()
+                                              End Sub, list.cmdPrint, list.cmdCancel, answered)
+
+        Assert.Contains("file:加入者情報一覧(13B0001).xls", answered)
+        Dim row2 As String = String.Join("|", sheet.GetRow(1).Cells.Select(Function(c) c.ToString()))
+        Assert.StartsWith("13B0001|00001|試験　花子|ﾃｽﾄ ﾊﾅｺ|", row2)
+        Assert.Contains("学校記号番号：13B0001", sheet.Header.Left)
+    End Sub
+
+    '届出一覧：学校、異動内容、対象年月日を選んで一覧表示し、印刷する
+    <Theory>
+    <InlineData(0, "資格取得報告一覧", "K6", "ﾃｽﾄ ﾊﾅｺ")>
+    <InlineData(1, "標準報酬月額改定届一覧", "V6", "300,000")>
+    <InlineData(2, "標準報酬基礎届一覧", "E2", "300000")>
+    <InlineData(3, "賞与等支給報告一覧", "E2", "500000")>
+    Public Sub NotificationListIsSavedAsAnExcelListOfItsType(idoIndex As Integer, title As String, address As String, expected As String)
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ")}, True)
+        TestTables.LoadAsMain()
+        Dim list As frmTodokedeList = My.Forms.frmTodokedeList
+        Dim answered As List(Of String) = Nothing
+        Dim period As String = If(idoIndex = 2, TestTables.NextYear, TestTables.FirstOfThisMonth)
+        Dim sheet As ISheet = PrintFrom(list, Sub()
+                                                  list.cboSchoolNo.SelectedIndex = 0
+                                                  list.cboIdoType.SelectedIndex = idoIndex
+                                                  list.cboTaisyouYearG.SelectedIndex = list.cboTaisyouYearG.FindString("令和")
+                                                  list.txtTaisyouYearY.Text = Mid(period, 2, 2)
+                                                  If list.txtTaisyouYearM.Enabled Then list.txtTaisyouYearM.Text = Mid(period, 4, 2)
+                                                  If list.txtTaisyouYearD.Enabled Then list.txtTaisyouYearD.Text = Mid(period, 6, 2)
+                                                  list.cmdList.PerformClick()
+                                              End Sub, list.cmdPrint, list.cmdCancel, answered)
+
+        Assert.Contains(title, sheet.Header.Center)
+        Assert.Contains(answered, Function(a) a.StartsWith("file:" & Replace(title, "一覧", "")))
+        Assert.Equal(expected, Text(sheet, address))
     End Sub
 
 End Class

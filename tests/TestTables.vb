@@ -8,7 +8,7 @@ Friend Module TestTables
     Public ReadOnly DataDir As String = Path.Combine(My.Application.Info.DirectoryPath, "data")
 
     '全テーブルを空にして、指定の行だけを置く
-    Public Sub ResetTables(Optional ByVal schoolLines As String() = Nothing, Optional ByVal syutokuLines As String() = Nothing)
+    Public Sub ResetTables(Optional ByVal schoolLines As String() = Nothing, Optional ByVal syutokuLines As String() = Nothing, Optional ByVal withNotifications As Boolean = False)
         Directory.CreateDirectory(DataDir)
         For Each f As String In Directory.GetFiles(DataDir)
             File.Delete(f)
@@ -19,16 +19,28 @@ Friend Module TestTables
         If syutokuLines IsNot Nothing Then
             File.WriteAllLines(Path.Combine(DataDir, "SyutokuTable.dat"), syutokuLines)
         End If
+        If withNotifications Then
+            '登録済みの加入者 00001 と、その 21110 / 21120 / 21140 の届出（画面から登録したものと同じ形）
+            File.WriteAllText(Path.Combine(DataDir, "MemberTable.dat"), "1,13B0001,00001,試験　花子,ﾃｽﾄ ﾊﾅｺ,4100520,2," & FirstOfThisMonth & ",,1234567890,1000001,東京都,千代田区,一ツ橋１番,ﾄｳｷﾖｳﾄ,ﾁﾖﾀﾞｸ,ﾋﾄﾂﾊﾞｼ1,1000000" & vbLf)
+            File.WriteAllText(Path.Combine(DataDir, "HousyuTable.dat"), ThisMonth & ",21110,13B0001,00001,ﾃｽﾄ ﾊﾅｺ,4100520,50809,300000,0,20000,320000,50810,300000,0,20000,320000,50811,300000,0,20000,320000,320000,,1000000" & vbLf)
+            File.WriteAllText(Path.Combine(DataDir, "KisoTable.dat"), NextYear & ",21120,13B0001,00001,ﾃｽﾄ ﾊﾅｺ,4100520,300000,0,20000,320000,300000,0,20000,320000,300000,0,20000,320000,320000,,0,,1000000" & vbLf)
+            File.WriteAllText(Path.Combine(DataDir, "SyoyoTable.dat"), ThisMonth & ",21140,13B0001,00001,ﾃｽﾄ ﾊﾅｺ,4100520,500000,1,0,0,,1000000" & vbLf)
+        End If
     End Sub
+
+    '今月（令和の元号コード 5 + 年 + 月）。届出の期間の検査は今日の日付による
+    Public ReadOnly ThisMonth As String = "5" & (Date.Now.Year - 2018).ToString("00") & Date.Now.Month.ToString("00")
+    Public ReadOnly FirstOfThisMonth As String = ThisMonth & "01"
+    Public ReadOnly NextYear As String = "5" & (Date.Now.Year - 2017).ToString("00")
 
     '学校テーブルの1行（代表校は sign=1）。画面から登録したものと同じ形
     Public Function SchoolLine(ByVal schoolNo As String, ByVal sign As String) As String
         Return schoolNo & ",見本学校,ｻﾝﾌﾟﾙｶﾞﾂｺｳ,山田　太郎,ﾔﾏﾀﾞ ﾀﾛｳ,0312345678,1000001,東京都,千代田区,一ツ橋１番," & sign & ",1000000"
     End Function
 
-    '資格取得（21010）の1行：令和8年12月1日取得、媒体未作成。画面から登録したものと同じ形
+    '資格取得（21010）の1行：今月1日取得、媒体未作成。画面から登録したものと同じ形
     Public Function SyutokuLine(ByVal schoolNo As String, ByVal kana As String) As String
-        Return "5081201,21010," & schoolNo & "," & kana & ",試験　花子,4100520,2,5081201,250000,0,10000,260000,,1,1234567890,5678,123456789018,1000001,ﾄｳｷﾖｳﾄ,ﾁﾖﾀﾞｸ,ﾋﾄﾂﾊﾞｼ1,東京都,千代田区,一ツ橋１番,,,1000000"
+        Return FirstOfThisMonth & ",21010," & schoolNo & "," & kana & ",試験　花子,4100520,2," & FirstOfThisMonth & ",250000,0,10000,260000,,1,1234567890,5678,123456789018,1000001,ﾄｳｷﾖｳﾄ,ﾁﾖﾀﾞｸ,ﾋﾄﾂﾊﾞｼ1,東京都,千代田区,一ツ橋１番,,,1000000"
     End Function
 
     'main の InitProc（画面定義とテーブルの読込）を、起動したばかりの空のテーブルに対して呼ぶ
