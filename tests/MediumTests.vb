@@ -121,4 +121,48 @@ Public Class MediumTests
         Assert.StartsWith("4:", errorRows(0))
     End Sub
 
+    <Fact>
+    Public Sub CoverLetterIsFilledFromTheCheckedMedium()
+        CreateMedium(m_outDir)
+        Directory.CreateDirectory(m_drive)
+        File.Copy(Path.Combine(m_outDir, "SYUTOKU.CSV"), Path.Combine(m_drive, "SYUTOKU.CSV"))
+        Dim letterDir As String = Path.Combine(m_outDir, "letter")
+        Directory.CreateDirectory(letterDir)
+        Dim check As frmDiskCheck = My.Forms.frmDiskCheck
+        Using owner As New frmMain, answers As New Dialogs
+            answers.SaveFolder = letterDir
+            owner.Show()
+            answers.Steps.Enqueue(Sub()
+                                      check.cboDrive.SelectedIndex = check.cboDrive.FindString("E")
+                                      check.cmdCheck.PerformClick()
+                                  End Sub)
+            answers.Steps.Enqueue(Sub() check.cmdSend.PerformClick())
+            answers.Steps.Enqueue(Sub() My.Forms.frmDiskCreate.cmdCreate.PerformClick())
+            answers.Steps.Enqueue(Sub()
+                                      If Not My.Forms.frmDiskCreate.IsDisposed AndAlso My.Forms.frmDiskCreate.Visible Then My.Forms.frmDiskCreate.cmdClose.PerformClick()
+                                  End Sub)
+            answers.Steps.Enqueue(Sub() check.cmdClose.PerformClick())
+            Forward(check, owner)
+            owner.Hide()
+        End Using
+
+        Dim files As String() = Directory.GetFiles(letterDir, "*.xls")
+        Assert.Single(files)
+        Dim sheet As NPOI.SS.UserModel.ISheet
+        Using stream As New FileStream(files(0), FileMode.Open, FileAccess.Read)
+            sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(stream).GetSheet("Sheet1")
+        End Using
+        Dim cell As Func(Of String, String) = Function(address)
+                                                  Dim ref As New NPOI.SS.Util.CellReference(address)
+                                                  Return sheet.GetRow(ref.Row).GetCell(ref.Col).ToString()
+                                              End Function
+        Assert.Equal("見本学校", cell("S10"))
+        Assert.Contains("資格取得報告", cell("A16"))
+        Assert.Equal("代表校⇒", cell("A25"))
+        Assert.Equal("13B0001", cell("F25"))
+        Assert.Equal("1", cell("AD25"))
+        Assert.Equal("1", cell("AD41"))
+        Assert.Equal("1", cell("L43"))
+    End Sub
+
 End Class
