@@ -55,4 +55,16 @@ Friend Module TestTables
         GetType(modAppControler).GetMethod("InitProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
     End Sub
 
+    '入力画面の項目に値を入れる（名前が cbo で始まるものはコードで選ぶ）
+    Public Sub Fill(ByVal screen As Form, ByVal ParamArray pairs As String())
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            Dim ctrl As Control = screen.Controls.Find(pairs(i), True)(0)
+            If TypeOf ctrl Is ComboBox Then
+                SetComboValue(ctrl, pairs(i + 1))
+            Else
+                ctrl.Text = pairs(i + 1)
+            End If
+        Next
+    End Sub
+
 End Module
