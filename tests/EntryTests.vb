@@ -96,7 +96,11 @@ Public Class EntryTests
         Assert.Contains(",123456789018,", saved(0))
     End Sub
 
+    '媒体作成済みで未登録の資格取得（"00000" の行）を読み込み、その行を個人番号 00001 で登録する操作
     Private Shared Function MemberFromTheAcquisitionRow(list As frmMemberList) As Action()
+        Dim created As String = TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ").Replace(",,,1000000", ",," & TestTables.FirstOfThisMonth & ",1000000")
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {created})
+        TestTables.LoadAsMain()
         Return {
             Sub()
                 list.cboSchoolNo.SelectedIndex = 0
@@ -114,9 +118,6 @@ Public Class EntryTests
 
     <Fact>
     Public Sub RegisteringTheAcquisitionRowStampsItOnceAndANextMemberLeavesIt()
-        Dim created As String = TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ").Replace(",,,1000000", ",," & TestTables.FirstOfThisMonth & ",1000000")
-        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {created})
-        TestTables.LoadAsMain()
         Dim list As frmMemberList = My.Forms.frmMemberList
         Dim steps As New List(Of Action)(MemberFromTheAcquisitionRow(list))
         ' 先の登録の日付の代わりの印
@@ -144,9 +145,6 @@ Public Class EntryTests
 
     <Fact>
     Public Sub ClearOnTheMemberListKeepsWhatCancelReverts()
-        Dim created As String = TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ").Replace(",,,1000000", ",," & TestTables.FirstOfThisMonth & ",1000000")
-        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {created})
-        TestTables.LoadAsMain()
         Dim list As frmMemberList = My.Forms.frmMemberList
         Dim steps As New List(Of Action)(MemberFromTheAcquisitionRow(list))
         steps.Add(Sub() My.Forms.frmMemberRegist.cmdClose.PerformClick())
