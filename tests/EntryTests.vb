@@ -159,4 +159,54 @@ Public Class EntryTests
         Assert.True(String.IsNullOrEmpty(g_syutokuList.Item(1).registGymd))
     End Sub
 
+    <Fact>
+    Public Sub ADuplicateMemberNumberIsRefusedAndMarked()
+        Dim list As frmMemberList = My.Forms.frmMemberList
+        Dim steps As New List(Of Action)(MemberFromTheAcquisitionRow(list))
+        Dim marked As Drawing.Color
+        steps.Add(Sub()
+                      ' 同じ個人番号でもう一人
+                      TestTables.Fill(My.Forms.frmMemberRegist, "txtMemberNo", "00001", "txtNameKanji", "見本　一郎", "txtNameKana", "ﾐﾎﾝ ｲﾁﾛｳ",
+                                      "cboBirthG", "4", "txtBirthY", "01", "txtBirthM", "01", "txtBirthD", "10", "cboSex", "1",
+                                      "cboGetG", "5", "txtGetY", Mid(TestTables.FirstOfThisMonth, 2, 2), "txtGetM", Mid(TestTables.FirstOfThisMonth, 4, 2), "txtGetD", "01")
+                      My.Forms.frmMemberRegist.cmdRegist.PerformClick()
+                  End Sub)
+        steps.Add(Sub()
+                      marked = My.Forms.frmMemberRegist.txtMemberNo.BackColor
+                      My.Forms.frmMemberRegist.cmdClose.PerformClick()
+                  End Sub)
+        steps.Add(Sub() list.cmdSaveEnd.PerformClick())
+        Run(list, steps.ToArray())
+
+        Assert.Equal(Drawing.Color.Red, marked)
+        Assert.Single(Table("MemberTable.dat"))
+    End Sub
+
+    <Fact>
+    Public Sub DeletingANotificationRemovesItFromTheSavedTable()
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ"), TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ｼﾞﾛｳ")})
+        TestTables.LoadAsMain()
+        Dim list As frmTodokedeList = My.Forms.frmTodokedeList
+        Dim answered As List(Of String) = Run(list,
+            Sub()
+                list.cboSchoolNo.SelectedIndex = 0
+                list.cboIdoType.SelectedIndex = 0
+                list.cboTaisyouYearG.SelectedIndex = list.cboTaisyouYearG.FindString("令和")
+                list.txtTaisyouYearY.Text = Mid(TestTables.FirstOfThisMonth, 2, 2)
+                list.txtTaisyouYearM.Text = Mid(TestTables.FirstOfThisMonth, 4, 2)
+                list.txtTaisyouYearD.Text = "01"
+                list.cmdList.PerformClick()
+            End Sub,
+            Sub()
+                list.msgMemberList.ClearSelection()
+                list.msgMemberList.Rows(1).Selected = True
+                list.cmdDelete.PerformClick()
+            End Sub,
+            Sub() list.cmdSaveEnd.PerformClick())
+
+        Assert.DoesNotContain(answered, Function(a) a.StartsWith("error:"))
+        Dim saved As String() = Table("SyutokuTable.dat")
+        Assert.Single(saved)
+    End Sub
+
 End Class
