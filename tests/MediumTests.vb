@@ -43,17 +43,24 @@ Public Class MediumTests
 
     <Fact>
     Public Sub CreatingTheAcquisitionMediumWritesItsBlocksAndStampsTheRecord()
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1"), TestTables.SchoolLine("13B0002", "0")},
+                               {TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ"), TestTables.SyutokuLine("13B0002", "ﾃｽﾄ ｼﾞﾛｳ")})
+        TestTables.LoadAsMain()
         Dim answered As List(Of String) = CreateMedium(m_outDir)
 
         Assert.Contains("file:SYUTOKU.CSV", answered)
         Dim lines As String() = File.ReadAllLines(Path.Combine(m_outDir, "SYUTOKU.CSV"))
-        Assert.Equal(4, lines.Length)
+        Assert.Equal(7, lines.Length)
         Assert.Equal("10000,13B0001," & GetAppVersion1(), lines(0))
-        Assert.StartsWith("20000,13B0001,2,ｻﾝﾌﾟﾙｶﾞﾂｺｳ,ﾔﾏﾀﾞ ﾀﾛｳ," & TestTables.FirstOfThisMonth & ",", lines(1))
-        Assert.StartsWith("21010,13B0001,ﾃｽﾄ ﾊﾅｺ,試験　花子,4100520,2," & TestTables.FirstOfThisMonth & ",", lines(2))
-        Assert.Equal("99999,1", lines(3))
+        ' 学校ごとに 20000 / 明細 / 99999 の一組
+        For Each block As Integer In {1, 4}
+            Assert.StartsWith("20000,13B000" & If(block = 1, "1", "2") & ",2,ｻﾝﾌﾟﾙｶﾞﾂｺｳ,ﾔﾏﾀﾞ ﾀﾛｳ," & TestTables.FirstOfThisMonth & ",", lines(block))
+            Assert.StartsWith("21010,13B000" & If(block = 1, "1,ﾃｽﾄ ﾊﾅｺ", "2,ﾃｽﾄ ｼﾞﾛｳ") & ",試験　花子,4100520,2," & TestTables.FirstOfThisMonth & ",", lines(block + 1))
+            Assert.Equal("99999,1", lines(block + 2))
+        Next
         Dim created As String = g_syutokuList.Item(1).createGymd
         Assert.Matches("^5\d{6}$", created)
+        Assert.Equal(created, g_syutokuList.Item(2).createGymd)
         Assert.Contains("," & created & ",", File.ReadAllText(Path.Combine(TestTables.DataDir, "SyutokuTable.dat")))
     End Sub
 
