@@ -73,15 +73,7 @@ Public Class EntryTests
                                              My.Forms.frmTodokedeSyutoku.cmdRegist.PerformClick()
                                          End Sub
         Dim answered As List(Of String) = Run(list,
-            Sub()
-                list.cboSchoolNo.SelectedIndex = 0
-                list.cboIdoType.SelectedIndex = 0
-                list.cboTaisyouYearG.SelectedIndex = list.cboTaisyouYearG.FindString("令和")
-                list.txtTaisyouYearY.Text = Mid(TestTables.FirstOfThisMonth, 2, 2)
-                list.txtTaisyouYearM.Text = Mid(TestTables.FirstOfThisMonth, 4, 2)
-                list.txtTaisyouYearD.Text = "01"
-                list.cmdList.PerformClick()
-            End Sub,
+            Sub() TestTables.ListNotifications(list, 0, TestTables.FirstOfThisMonth),
             Sub() list.cmdNew.PerformClick(),
             Sub() entry("123456789012"),
             Sub() entry("123456789018"),
@@ -188,15 +180,7 @@ Public Class EntryTests
         TestTables.LoadAsMain()
         Dim list As frmTodokedeList = My.Forms.frmTodokedeList
         Dim answered As List(Of String) = Run(list,
-            Sub()
-                list.cboSchoolNo.SelectedIndex = 0
-                list.cboIdoType.SelectedIndex = 0
-                list.cboTaisyouYearG.SelectedIndex = list.cboTaisyouYearG.FindString("令和")
-                list.txtTaisyouYearY.Text = Mid(TestTables.FirstOfThisMonth, 2, 2)
-                list.txtTaisyouYearM.Text = Mid(TestTables.FirstOfThisMonth, 4, 2)
-                list.txtTaisyouYearD.Text = "01"
-                list.cmdList.PerformClick()
-            End Sub,
+            Sub() TestTables.ListNotifications(list, 0, TestTables.FirstOfThisMonth),
             Sub()
                 list.msgMemberList.ClearSelection()
                 list.msgMemberList.Rows(1).Selected = True

@@ -84,15 +84,7 @@ Public Class ReportTests
         Dim list As frmTodokedeList = My.Forms.frmTodokedeList
         Dim answered As List(Of String) = Nothing
         Dim period As String = If(idoIndex = 2, TestTables.NextYear, TestTables.FirstOfThisMonth)
-        Dim sheet As ISheet = PrintFrom(list, Sub()
-                                                  list.cboSchoolNo.SelectedIndex = 0
-                                                  list.cboIdoType.SelectedIndex = idoIndex
-                                                  list.cboTaisyouYearG.SelectedIndex = list.cboTaisyouYearG.FindString("令和")
-                                                  list.txtTaisyouYearY.Text = Mid(period, 2, 2)
-                                                  If list.txtTaisyouYearM.Enabled Then list.txtTaisyouYearM.Text = Mid(period, 4, 2)
-                                                  If list.txtTaisyouYearD.Enabled Then list.txtTaisyouYearD.Text = Mid(period, 6, 2)
-                                                  list.cmdList.PerformClick()
-                                              End Sub, list.cmdPrint, list.cmdCancel, answered)
+        Dim sheet As ISheet = PrintFrom(list, Sub() TestTables.ListNotifications(list, idoIndex, period), list.cmdPrint, list.cmdCancel, answered)
 
         Assert.Contains(title, sheet.Header.Center)
         Assert.Contains(answered, Function(a) a.StartsWith("file:" & Replace(title, "一覧", "")))

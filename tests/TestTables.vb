@@ -67,4 +67,15 @@ Friend Module TestTables
         Next
     End Sub
 
+    '届出一覧：学校、異動内容、令和の対象年月日（元号コード付き）を選んで一覧表示する
+    Public Sub ListNotifications(ByVal list As frmTodokedeList, ByVal idoIndex As Integer, ByVal period As String)
+        list.cboSchoolNo.SelectedIndex = 0
+        list.cboIdoType.SelectedIndex = idoIndex
+        list.cboTaisyouYearG.SelectedIndex = list.cboTaisyouYearG.FindString("令和")
+        list.txtTaisyouYearY.Text = Mid(period, 2, 2)
+        If list.txtTaisyouYearM.Enabled Then list.txtTaisyouYearM.Text = Mid(period, 4, 2)
+        If list.txtTaisyouYearD.Enabled Then list.txtTaisyouYearD.Text = Mid(period, 6, 2)
+        list.cmdList.PerformClick()
+    End Sub
+
 End Module
