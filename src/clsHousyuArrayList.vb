@@ -142,12 +142,19 @@ Friend Class clsHousyuArrayList
 	' ******************************************************************************
 	Public Sub Modify(ByVal rec As clsHousyuRecord)
 
+		Dim stored As clsHousyuRecord
+
 		'コレクション設定
-		recList.Item(rec.ID).SetRecord(rec.GetRecord)
-		' SetRecord replaces selectYM, SchoolNo and MemberNo but leaves primaryKey alone, so the
-		' key is rebuilt after the copy. The stored object is updated in place, so every list
-		' holding that object sees the change.
-		recList.Item(rec.ID).SetPrimaryKey()
+		For Each stored In recList
+			If stored.ID = rec.ID Then
+				stored.SetRecord(rec.GetRecord)
+				' SetRecord replaces selectYM, SchoolNo and MemberNo but leaves primaryKey alone, so the
+				' key is rebuilt after the copy. The stored object is updated in place, so every list
+				' holding that object sees the change.
+				stored.SetPrimaryKey()
+				Exit For
+			End If
+		Next stored
 	End Sub
 
 	' ******************************************************************************
