@@ -43,11 +43,17 @@ Friend Class clsKisoArrayList
 
     '-----レコードの変更-----
     Public Sub Modify(ByVal rec As clsKisoRecord)
-        ' rec.ID is passed as a number, so the Collection reads it as a 1-based position, not a
-        ' key. Only field values are copied into the stored record; its ID and flags stay, and its
+        ' The stored record is found by its ID, not by position or key. Only field values are
+        ' copied into the stored record; its ID and flags stay, and its
         ' primary key is rebuilt from the new values.
-        recList.Item(rec.ID).SetRecord((rec.GetRecord()))
-        recList.Item(rec.ID).SetPrimaryKey()
+        Dim curRec As clsKisoRecord
+        For Each curRec In recList
+            If curRec.ID = rec.ID Then
+                curRec.SetRecord((rec.GetRecord()))
+                curRec.SetPrimaryKey()
+                Exit For
+            End If
+        Next
     End Sub
 
 
@@ -59,14 +65,21 @@ Friend Class clsKisoArrayList
     '-----レコードの削除-----
     Public Sub Remove(ByVal recId As Integer)
         Call recList.Remove(CStr(recId))
+        ' Keys are renumbered "1" to count in the current order; record objects and IDs are kept.
+        Dim tmpList As New clsKisoArrayList
+        Dim rec As clsKisoRecord
+        For Each rec In recList
+            Call tmpList.AddList(rec)
+        Next
+        recList = tmpList.recList
+        g_nextID = recList.Count
     End Sub
 
     '-----レコードの取得-----
     Public Function Item(ByVal recId As Integer) As clsKisoRecord
         ' Lookup is by key CStr(recId), not by position. The loops in this class pass 1 to count,
         ' which finds the right record only while keys run "1" to count in list order. Every add
-        ' takes the next key from g_nextID and OrderByMapping renumbers, so this holds as long as
-        ' Remove is not used.
+        ' takes the next key from g_nextID and OrderByMapping and Remove renumber, so this holds.
         Item = recList.Item(CStr(recId))
     End Function
     '-----レコードの削除フラグセット-----
