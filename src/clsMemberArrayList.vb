@@ -92,14 +92,20 @@ Friend Class clsMemberArrayList
 	Public Sub Modify(ByVal rec As clsMemberRecord)
 
 		' コレクションを修正する
+		Dim wkRec As clsMemberRecord
 
 		' レコードの設定
-		recList.Item(rec.ID).SetRecord(rec.GetRecord)
-		' The key is rebuilt after the data fields change, because it includes schoolNo and
-		' memberNo. The Integer ID given to Collection.Item here and on the line above selects by
-		' position, not by key, so it reaches the intended record only while ID equals its
-		' position. SetRecord does not copy serialNo, so the stored record keeps its own ID.
-		recList.Item(rec.ID).SetPrimaryKey()
+		For Each wkRec In recList
+			If wkRec.ID = rec.ID Then
+				wkRec.SetRecord(rec.GetRecord)
+				' The key is rebuilt after the data fields change, because it includes schoolNo and
+				' memberNo. The stored record is found by its ID, since positions and collection
+				' keys change after a sort or a removal. SetRecord does not copy serialNo, so the
+				' stored record keeps its own ID.
+				wkRec.SetPrimaryKey()
+				Exit For
+			End If
+		Next wkRec
 
 	End Sub
 
@@ -133,9 +139,9 @@ Friend Class clsMemberArrayList
 	' ============================================================================
 	Public Function Item(ByVal recId As Integer) As clsMemberRecord
 
-		' Item looks up by collection key, not by position. The index loops in this class pass 1
-		' to count() as keys, so they reach every record only while the keys run "1" to "n" with
-		' no gap. AddList on a fresh list and OrderByMapping leave the keys that way.
+		' Item looks up by collection key, not by position. The index loops in this class read
+		' recList by position instead, so gaps left in the keys by Remove do not affect them.
+		' AddList on a fresh list and OrderByMapping number the keys "1" to "n".
 		Item = recList.Item(CStr(recId))
 
 	End Function
@@ -190,7 +196,7 @@ Friend Class clsMemberArrayList
 
 			' 要素数分、繰り返し
 			For tblCnt = 1 To count()
-				wkRec = Item(tblCnt)
+				wkRec = recList.Item(tblCnt)
 
 				' 既にレコードが削除されていたら比較しない
 				If wkRec.IsDelete Then
@@ -245,7 +251,7 @@ nextRec:
 
 		' 要素数分、繰り返し
 		For tblCnt = 1 To count()
-			wkRec = Item(tblCnt)
+			wkRec = recList.Item(tblCnt)
 
 			' 削除フラグが設定されていなければカウントアップ
 			If Not wkRec.IsDelete Then
@@ -283,10 +289,10 @@ nextRec:
 
 		' 要素数分、繰り返し
 		For tblCnt = 1 To count()
-			If Not Item(tblCnt).IsDelete() Then
-				If schoolNo = Item(tblCnt).schoolNo Or schoolNo = "*" Then
-					If Item(tblCnt).memberNo <> "00000" Then
-						findRecList.AddList(Item(tblCnt))
+			If Not recList.Item(tblCnt).IsDelete() Then
+				If schoolNo = recList.Item(tblCnt).schoolNo Or schoolNo = "*" Then
+					If recList.Item(tblCnt).memberNo <> "00000" Then
+						findRecList.AddList(recList.Item(tblCnt))
 					End If
 				End If
 			End If
@@ -318,7 +324,7 @@ nextRec:
 			For tblCnt = 1 To count()
 
 				' 要素を読み込む
-				wkRec = Item(tblCnt)
+				wkRec = recList.Item(tblCnt)
 
 				' 削除フラグが設定されていたら比較しない
 				If wkRec.IsDelete Then
@@ -369,7 +375,7 @@ nextRec:
 			For tblCnt = 1 To count()
 
 				' 要素を読み込む
-				wkRec = Item(tblCnt)
+				wkRec = recList.Item(tblCnt)
 
 				' 削除フラグが設定されていたら比較しない
 				If wkRec.IsDelete Then
@@ -440,7 +446,7 @@ nextRec:
 			For tblCnt = 1 To count()
 
 				' 要素を読み込む
-				wkRec = Item(tblCnt)
+				wkRec = recList.Item(tblCnt)
 
 				' 削除フラグが設定されていたら比較しない
 				If wkRec.IsDelete Then
@@ -535,7 +541,7 @@ nextRec:
 			rec = New clsMemberRecord
 			' This is a copy, so changes to the merged list do not reach this list's records. The
 			' source ID is kept and the primary key is rebuilt from it.
-			rec = Item(tblCnt).CopyRecord
+			rec = recList.Item(tblCnt).CopyRecord
 			rec.SetPrimaryKey()
 			findRecList.AddList(rec)
 		Next tblCnt
@@ -581,8 +587,8 @@ nextRec:
 
 		' ソート用マッピングテーブル作成
 		ReDim mapping(bottom)
-		' mapping(0) is left unused so that mapping(i) holds the key of the record at position i,
-		' matching the 1-based collection.
+		' mapping(0) is left unused so that mapping(i) holds the position of the record placed at
+		' i, matching the 1-based collection.
 		For tblCnt = 1 To UBound(mapping)
 			mapping(tblCnt) = tblCnt
 		Next tblCnt
@@ -596,8 +602,8 @@ nextRec:
 			' shrinks by one per pass.
 			For current = topMapping + 1 To row
 				prev = current - 1
-				recCurr = Item(mapping(current))
-				recPrev = Item(mapping(prev))
+				recCurr = recList.Item(mapping(current))
+				recPrev = recList.Item(mapping(prev))
 
 				' 一致判定
 				isCurrSchool = IIf(schoolNo = recCurr.schoolNo, True, False)
@@ -666,7 +672,7 @@ nextRec:
 			' AddList gives each record a new key from tmpList's own counter, 1 to n in mapping
 			' order, so Item(i) then returns the i-th sorted record. The record's own ID is left
 			' as it was, and deleted records are carried over too.
-			tmpList.AddList(Item(mapping(row)))
+			tmpList.AddList(recList.Item(mapping(row)))
 		Next row
 
 		' コレクションと入れ替え
@@ -696,7 +702,7 @@ nextRec:
 		' 要素数分、繰り返し
 		For tblCnt = 1 To count()
 			' レコードをコピーする
-			newArrayList.AddList(Item(tblCnt).CopyRecord)
+			newArrayList.AddList(recList.Item(tblCnt).CopyRecord)
 		Next tblCnt
 
 		' 複写したリストを返却する
@@ -727,7 +733,7 @@ nextRec:
 
 		' 要素数分、繰り返し
 		For tblCnt = 1 To count()
-			wkRec = Item(tblCnt)
+			wkRec = recList.Item(tblCnt)
 
 			' 削除フラグが立っていないデータを追加
 			If Not wkRec.IsDelete Then
@@ -804,7 +810,7 @@ nextRec:
 			schoolNo = g_schoolList.GetSchoolReader()
 
 			' 中央のレコードを基準値とする
-			pivotRec = Item(mapping((left_Renamed + right_Renamed) \ 2))
+			pivotRec = recList.Item(mapping((left_Renamed + right_Renamed) \ 2))
 
 			' 基準値がログイン先か判定
 			pivotNo = IIf(schoolNo = pivotRec.schoolNo, 1, 0)
@@ -814,7 +820,7 @@ nextRec:
 
 			Do
 				Do
-					upRec = Item(mapping(up))
+					upRec = recList.Item(mapping(up))
 
 					upNo = IIf(schoolNo = upRec.schoolNo, 1, 0)
 					' A higher upNo means this record is of the signed-in school and the pivot is
@@ -841,7 +847,7 @@ nextRec:
 					End If
 				Loop
 				Do
-					downRec = Item(mapping(down))
+					downRec = recList.Item(mapping(down))
 					downNo = IIf(schoolNo = downRec.schoolNo, 1, 0)
 
 					If downNo < pivotNo Then
