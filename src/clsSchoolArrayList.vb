@@ -80,8 +80,14 @@ Friend Class clsSchoolArrayList
         
         ' SetPrimaryKey must follow SetRecord, because the key is taken from the school number
         ' just copied in, and IsExistKey compares against it.
-        recList.Item(rec.ID).SetRecord(rec.GetRecord)
-        recList.Item(rec.ID).SetPrimaryKey()
+        Dim wrkRec As clsSchoolRecord
+        For Each wrkRec In recList
+            If wrkRec.ID = rec.ID Then
+                wrkRec.SetRecord(rec.GetRecord)
+                wrkRec.SetPrimaryKey()
+                Exit For
+            End If
+        Next
         
     End Sub
     '-----------------------------------------------------------------------------------
@@ -135,9 +141,9 @@ Friend Class clsSchoolArrayList
         
         ' When IsNullStr is true for the key, nothing is compared and rcNormal is returned.
         If IsNullStr(primaryKeyStr) = False Then
-            ' Reads keys "1" to count, so it relies on the keys running from 1 without gaps.
+            ' Reads positions 1 to count.
             For i = 1 To count()
-                wrkRec = Item(i)
+                wrkRec = recList.Item(i)
                 If wrkRec.IsDelete() = False Then
                     
                     cmpKeyStr = CStr(wrkRec.ID)
@@ -169,7 +175,7 @@ Friend Class clsSchoolArrayList
         
         registeredDataCount = 0
         For i = 1 To count()
-            wrkRec = Item(i)
+            wrkRec = recList.Item(i)
             If wrkRec.IsDelete() = False Then
                 registeredDataCount = registeredDataCount + 1
             End If
@@ -217,7 +223,7 @@ Friend Class clsSchoolArrayList
         GetSchoolReader = Nothing
         
         For i = 1 To count
-            rec = Item(i)
+            rec = recList.Item(i)
             If rec.IsDelete() = False Then
                 If rec.schoolSign = "1" Then
                     GetSchoolReader = rec.SchoolNo
@@ -238,12 +244,12 @@ Friend Class clsSchoolArrayList
         Dim laSchoolArrList As New clsSchoolArrayList
         
         For i = 1 To count()
-            If Item(i).IsDelete = False Then
+            If recList.Item(i).IsDelete = False Then
                 ' "*" matches every live record.
-                If schoolNo = Item(i).schoolNo Or schoolNo = "*" Then
+                If schoolNo = recList.Item(i).schoolNo Or schoolNo = "*" Then
                     ' The result holds the same record objects, so changes made through it show in
                     ' this list. Its keys run from 1.
-                    Call laSchoolArrList.AddList(Item(i))
+                    Call laSchoolArrList.AddList(recList.Item(i))
                 End If
             End If
         Next
@@ -284,8 +290,8 @@ Friend Class clsSchoolArrayList
         For I = TOP To BOTTOM Step -1
             For J = BOTTOM + 1 To I
                 mappingMin = J - 1
-                k = Item(Mapping(J))
-                m = Item(Mapping(mappingMin))
+                k = recList.Item(Mapping(J))
+                m = recList.Item(Mapping(mappingMin))
                 KIsRead = IIf(k.schoolSign = "1", True, False)
                 MIsRead = IIf(m.schoolSign = "1", True, False)
                 
@@ -329,7 +335,7 @@ Friend Class clsSchoolArrayList
         Dim laSchoolArrList As New clsSchoolArrayList
         
         For i = 1 To UBound(mapping)
-            Call laSchoolArrList.AddList(Item(mapping(i)))
+            Call laSchoolArrList.AddList(recList.Item(mapping(i)))
         Next
         
         ' The records keep their IDs, so after a sort a record's key is its new position and may
@@ -349,7 +355,7 @@ Friend Class clsSchoolArrayList
         
         laSchoolArrList = New clsSchoolArrayList
         For i = 1 To count
-            Call laSchoolArrList.AddList(Item(i).CopyRecord)
+            Call laSchoolArrList.AddList(recList.Item(i).CopyRecord)
         Next
         
         CopyArrayList = laSchoolArrList
@@ -370,7 +376,7 @@ Friend Class clsSchoolArrayList
         ' Sorts this list in place before copying, so the caller's list is reordered as well.
         Call QSort()
         For i = 1 To count
-            workRec = Item(i)
+            workRec = recList.Item(i)
             If workRec.IsDelete = False Then
                 ' AddNew gives the copies new IDs from 1 in sorted order, so IDs and keys agree in
                 ' the returned list.
@@ -421,12 +427,12 @@ Friend Class clsSchoolArrayList
         If left_Renamed < right_Renamed Then
             ' The pivot is the middle record of the range. For example, left 1 and right 6 give
             ' position 3.
-            wrkRec = Item(mapping((left_Renamed + right_Renamed) \ 2))
+            wrkRec = recList.Item(mapping((left_Renamed + right_Renamed) \ 2))
             i = left_Renamed
             j = right_Renamed
             Do 
                 Do 
-                    iRec = Item(mapping(i))
+                    iRec = recList.Item(mapping(i))
                     ' Each scan stops at a record equal to the pivot, so in the first pass the
                     ' pivot itself keeps i and j inside the range.
                     If iRec.schoolSign > wrkRec.schoolSign Then
@@ -443,7 +449,7 @@ Friend Class clsSchoolArrayList
                 Loop 
                 
                 Do 
-                    jRec = Item(mapping(j))
+                    jRec = recList.Item(mapping(j))
                     If jRec.schoolSign < wrkRec.schoolSign Then
                         j = j - 1
                     ElseIf jRec.schoolSign = wrkRec.schoolSign Then
