@@ -56,8 +56,8 @@ Friend Class clsSyoyoArrayList
   '**********************************************************************
   Function GetSerialNo() As Integer
 
-    ' Per-instance counter starting at 0, so the first key is 1. It is never reset, not even when
-    ' OrderByMapping replaces recList.
+    ' Per-instance counter starting at 0, so the first key is 1. Only Remove sets it back; it is
+    ' not reset when OrderByMapping replaces recList.
     j = j + 1
 
     GetSerialNo = j
@@ -113,12 +113,19 @@ Friend Class clsSyoyoArrayList
   '**********************************************************************
   Public Sub Modify(ByVal rec As clsSyoyoRecord)
 
+    Dim i As Integer
+
     'リストは１始まり
-    recList.Item(rec.ID).SetRecord(rec.GetRecord())
-    ' An Integer argument makes Collection.Item look up by 1-based position, not by key as Item()
-    ' does. The two agree only while IDs equal positions, which AddList and OrderByMapping do not
-    ' keep. SetRecord leaves the primary key alone, so it is rebuilt here from the new fields.
-    recList.Item(rec.ID).SetPrimaryKey()
+    ' The target is found by ID, or by the object itself, since AddList and OrderByMapping do not
+    ' keep IDs equal to positions. SetRecord leaves the primary key alone, so it is rebuilt here
+    ' from the new fields.
+    For i = 1 To count()
+      If (Item(i) Is rec) Or (rec.ID <> 0 And Item(i).ID = rec.ID) Then
+        Item(i).SetRecord(rec.GetRecord())
+        Item(i).SetPrimaryKey()
+        Exit For
+      End If
+    Next
 
     rec = Nothing
 
@@ -142,8 +149,18 @@ Friend Class clsSyoyoArrayList
   ' 引数      : recId  (i)  削除するレコードのシリアル番号
   '**********************************************************************
   Public Sub Remove(ByVal recId As Integer)
-    ' Later records keep their keys, so after this the keys no longer run from 1 to count.
+    Dim i As Integer
+    Dim bufList As clsSyoyoArrayList
+
+    ' Later records move down one key, so the keys still run from 1 to count.
     recList.Remove(CStr(recId))
+    bufList = New clsSyoyoArrayList
+    For i = 1 To recList.Count
+      bufList.AddList(recList.Item(i))
+    Next i
+    recList = bufList.recList
+    j = recList.Count
+    bufList = Nothing
   End Sub
 
   '**********************************************************************
