@@ -74,7 +74,7 @@ Partial Class frmDiskList
             If sToolTip <> "" AndAlso sToolTip.Length > 0 Then
 
                 ' This flag keeps each mouse move from showing the tooltip again; it is cleared
-                ' only when the pointer is over something other than an input control.
+                ' when the pointer is over something other than an input control or leaves a control.
                 If f_ToolTip = False Then
                     ToolTip1.Show(sToolTip, t, p2, 5000)
                     f_ToolTip = True
@@ -96,6 +96,7 @@ Partial Class frmDiskList
         ' and leaves it ready for the next Show.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
     ''' <summary>
     ''' 「異動処理区分・発行年月日」に選択
