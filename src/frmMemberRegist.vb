@@ -137,7 +137,7 @@ ErrorHandler:
 				' The mode is set to new before InitProc, so InitProc takes the InitNewScreen
 				' branch.
 				Call IxneVo.SetActionMode(IxneVo.actionConstants.actNew)
-				Call InitProc(IxneVo.initProcConstants.initLoad)
+				Call InitProc(IxneVo.initProcConstants.initClear)
 				
 				'１項目目にフォーカスセットする
 				Call IxneVo.TopFocus(m_tabOrder)
@@ -1380,8 +1380,8 @@ ErrorHandler:
             If strToolTip <> "" Then
                 If strToolTip.Length > 0 Then
                     ' f_ToolTip stops Show from being called on every mouse move. It is cleared
-                    ' only over a control outside these four types, so moving straight onto
-                    ' another such box leaves it set.
+                    ' over a control outside these four types and when the mouse leaves a
+                    ' control.
                     If f_ToolTip = False Then
                         ToolTip1.Show(strToolTip, c, show_pnt, 5000)
                         f_ToolTip = True
@@ -1404,9 +1404,10 @@ ErrorHandler:
     Private Sub Control_MouseLeave(sender As Object, e As System.EventArgs)
 
         ' Turning Active off and on hides the tip now showing and leaves the ToolTip usable.
-        ' f_ToolTip is not cleared here.
+        ' f_ToolTip is cleared as well.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
 
     End Sub
 
