@@ -345,14 +345,18 @@ LABEL_SYS_ERR_VB:
 		On Error GoTo LABEL_SYS_ERR_VB
 		
 		' SelectedRows is not ordered by row index, since it follows the order of selection, so
-		' take both ends and swap below if needed to get current <= last (rows 3 to 7 selected
+		' scan every selected row for the lowest and highest index to get current <= last (rows 3 to 7 selected
 		' upward still give current = 4, last = 8).
-		current = msgSchoolList.SelectedRows.Item(msgSchoolList.SelectedRows.Count - 1).Index + 1
-		last = msgSchoolList.SelectedRows.Item(0).Index + 1
-		If current > last Then
-			current = msgSchoolList.SelectedRows.Item(0).Index + 1
-			last = msgSchoolList.SelectedRows.Item(msgSchoolList.SelectedRows.Count - 1).Index + 1
-		End If
+		current = msgSchoolList.SelectedRows.Item(0).Index + 1
+		last = current
+		For i = 1 To msgSchoolList.SelectedRows.Count - 1
+			If msgSchoolList.SelectedRows.Item(i).Index + 1 < current Then
+				current = msgSchoolList.SelectedRows.Item(i).Index + 1
+			End If
+			If msgSchoolList.SelectedRows.Item(i).Index + 1 > last Then
+				last = msgSchoolList.SelectedRows.Item(i).Index + 1
+			End If
+		Next i
 		'画面に入力されている学校情報レコードの削除
 		If current < 1 Then
 			Call CallUserMsg("UC_NO_CHOICE_RECORD", "", "", "")
