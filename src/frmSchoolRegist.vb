@@ -975,6 +975,8 @@ AddScreen_Error:
         Dim ctl_tmp As System.Windows.Forms.Control
         entryControl = GetAllControls(Me)
 
+        RemoveHandler MouseMove, AddressOf Control_MouseMove
+        RemoveHandler MouseLeave, AddressOf Control_MouseLeave
         AddHandler MouseMove, AddressOf Control_MouseMove
         AddHandler MouseLeave, AddressOf Control_MouseLeave
 
@@ -982,6 +984,8 @@ AddScreen_Error:
             If TypeOf ctl_tmp Is TextBox OrElse TypeOf ctl_tmp Is ComboBox OrElse _
             TypeOf ctl_tmp Is ListBox OrElse TypeOf ctl_tmp Is CheckBox OrElse _
             TypeOf ctl_tmp Is GroupBox Then
+                RemoveHandler ctl_tmp.MouseMove, AddressOf Control_MouseMove
+                RemoveHandler ctl_tmp.MouseLeave, AddressOf Control_MouseLeave
                 AddHandler ctl_tmp.MouseMove, AddressOf Control_MouseMove
                 AddHandler ctl_tmp.MouseLeave, AddressOf Control_MouseLeave
             End If
