@@ -664,6 +664,7 @@ L0:
     ''' discard.
     ''' </summary>
     Private Function endProc(ByVal endMode As endProcConstants) As Boolean
+        endProc = True
         If endMode = endProcConstants.endExit Then
             ' 終了処理を行います
             ' 変更点をチェックします
