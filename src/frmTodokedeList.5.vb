@@ -208,8 +208,8 @@ Partial Class frmTodokedeList
             sToolTip = ToolTip1.GetToolTip(target)
             If sToolTip <> "" AndAlso sToolTip.Length > 0 Then
                 ' The flag keeps Show from running on every mouse move, which would restart the
-                ' 5000 ms display. It is cleared only when the pointer is over something other
-                ' than an input control.
+                ' 5000 ms display. It is cleared when the pointer leaves a control or is over
+                ' something other than an input control.
                 If f_ToolTip = False Then
                     ToolTip1.Show(sToolTip, target, bPoint, 5000)
                     f_ToolTip = True
@@ -224,6 +224,7 @@ Partial Class frmTodokedeList
         ' Turning the tooltip off and on hides the tip that is showing now.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 #End Region
 
