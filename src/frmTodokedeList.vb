@@ -290,6 +290,10 @@ err_Renamed:
 
         '選択されたレコードを削除する
         '選択行(開始、終了)インデックスを取得する
+        If msgMemberList.SelectedRows.Count = 0 Then
+            Call CallUserMsg("UC_NO_CHOICE_RECORD")
+            Exit Sub
+        End If
         selectToIndex = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
         selectFromIndex = msgMemberList.SelectedRows(0).Index + 1
 
@@ -298,6 +302,10 @@ err_Renamed:
             selectToIndex = msgMemberList.SelectedRows(0).Index + 1
             selectFromIndex = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
         End If
+        For i = 0 To msgMemberList.SelectedRows.Count - 1
+            If msgMemberList.SelectedRows(i).Index + 1 < selectToIndex Then selectToIndex = msgMemberList.SelectedRows(i).Index + 1
+            If msgMemberList.SelectedRows(i).Index + 1 > selectFromIndex Then selectFromIndex = msgMemberList.SelectedRows(i).Index + 1
+        Next i
 
         'レコードを取得する
         If selectToIndex < 1 Then
