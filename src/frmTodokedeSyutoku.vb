@@ -184,7 +184,7 @@ ErrorHandler:
 		' アクションモード=新規
 		SetActionMode(actionConstants.actNew)
 		' 初期処理
-		InitProc(initProcConstants.initLoad)
+		InitProc(initProcConstants.initClear)
 
 		' 先頭へフォーカス設定
 		TopFocus(m_tabOrder)
@@ -690,6 +690,7 @@ ErrorHandler:
 		''
 		'' 備考　：
 		''+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+		EndProc = True
 		If endMode = endProcConstants.endExit Then
 			' 閉じる
 			' 画面情報が変わっているか？
