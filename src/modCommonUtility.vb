@@ -69,7 +69,10 @@ Module modCommonUtility
             .InitialDirectory = initDir
             .OverwritePrompt = True
 
-            .ShowDialog()
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                CallFileSaveDialog = ""
+                Exit Function
+            End If
         End With
 
         CallFileSaveDialog = dlgObj.FileName
@@ -952,6 +955,10 @@ ErrorHandler:
                     ToDoubleNo = ret3.Clone()
                 Else
                     '7桁未満
+                    Dim ret4(1) As String
+                    ret4(0) = kanyuNo
+                    ret4(1) = ""
+                    ToDoubleNo = ret4.Clone()
                 End If
             End If
         End If
@@ -1429,11 +1436,13 @@ ErrorHandler:
 
         For i = 0 To lstBox.Items.Count - 1
             If lstBox.GetSelected(CInt(i)) Then
-                ret = ret & "," & lstBox.Items(CInt(i)) & ","
+                ret = ret & lstBox.Items(CInt(i)) & ","
             End If
         Next
 
-        ret = Mid(ret, 1, Len(ret) - 1)
+        If Len(ret) > 0 Then
+            ret = Mid(ret, 1, Len(ret) - 1)
+        End If
 
         GetSelectedItems = ret
     End Function
