@@ -706,9 +706,9 @@ Module modFormControler
             Call ValidateKeyInput(KeyAscii, screen(idx))
         End If
 
-        ' Both 13 (Enter) and 108 move focus to the next control in tabOrder. KeyAscii is then set
+        ' Enter (13) moves focus to the next control in tabOrder. KeyAscii is then set
         ' to 0 and returned ByRef, so the caller can drop the key.
-        If KeyAscii = 13 Or KeyAscii = 108 Then
+        If KeyAscii = 13 Then
             Call NextFocus(frmObj, screen(idx), tabOrder)
             KeyAscii = 0
         End If
