@@ -106,7 +106,7 @@ Module modProperties
             strRtn(2) = "cboTaisyouYearG,対象年度(年月、年月日)-元号,0,0,2,,届出対象年度(年月、年月日)元号を選択。,1,1,1,1,0,0,0,0"
             strRtn(3) = "txtTaisyouYearY,対象年度(年月、年月日)-年,0,1,3,2,届出対象年度(年月、年月日)年を入力。,1,1,2,1,0,0,0,0"
             strRtn(4) = "txtTaisyouYearM,対象年度(年月、年月日)-月,0,1,4,2,届出対象年度(年月、年月日)月を入力。,1,1,2,1,0,0,0,0"
-            strRtn(5) = "txtTaisyouYearD,対象年度(年月、年月日)-日,0,1,4,2,届出対象年度(年月、年月日)日を入力。,1,1,2,1,0,0,0,0"
+            strRtn(5) = "txtTaisyouYearD,対象年度(年月、年月日)-日,0,1,5,2,届出対象年度(年月、年月日)日を入力。,1,1,2,1,0,0,0,0"
 
         ElseIf propertieName = "PROPERTIE_SYUTOKU" Then
 
@@ -325,7 +325,7 @@ Module modProperties
             ReDim strRtn(5)
             strRtn(0) = "datIdoCode,異動コード,1,,,,,1,5,5,1,0,0,0,0"
             strRtn(1) = "datSchoolNo,学校記号番号,1,,,,,1,7,7,1,0,1,0,0"
-            strRtn(2) = "datDiskType,媒体種類,1c,,,,,1,1,1,1,0,0,0,0"
+            strRtn(2) = "datDiskType,媒体種類,1,,,,,1,1,1,1,0,0,0,0"
             strRtn(3) = "datSchoolNameKana,学校名(カナ),1,,,,,1,1,35,0,1,0,0,0"
             strRtn(4) = "datDaihyouNameKana,学校代表者名(カナ),1,,,,,1,1,16,0,1,0,0,0"
             strRtn(5) = "datCreateYear,データ作成年月日,1,,,,,1,7,7,1,0,0,0,0"
