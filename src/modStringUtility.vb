@@ -264,7 +264,7 @@ Module modStringUtility
         For i = 1 To Len(full)
             strTemp = Mid(full, i, 1)
 
-            If InStr(1, FULL_SYMBOL, strTemp) > 0 Then
+            If InStr(1, FULL_SYMBOL, strTemp) > 0 And InStr(1, FULL_SYMBOL, strTemp) <= Len(SYMBOL) Then
                 'In FULL_SYMBOL
                 loc = CShort(InStr(1, FULL_SYMBOL, strTemp))
                 strBuffer += Mid(SYMBOL, loc, 1)
@@ -280,14 +280,14 @@ Module modStringUtility
                 'In FULL_KANA_SYMBOL
                 loc = CShort(InStr(1, FULL_KANA_SYMBOL, strTemp))
                 strBuffer += Mid(HALF_KANA_SYMBOL, loc, 1)
-            ElseIf InStr(1, FULL_KATAKANA_SEION, strTemp) > 0 Then
+            ElseIf InStr(1, FULL_KATAKANA_SEION, strTemp) > 0 And InStr(1, FULL_KATAKANA_SEION, strTemp) <= Len(HALF_KANA) Then
                 'In FULL_KATAKANA_SEION
                 loc = CShort(InStr(1, FULL_KATAKANA_SEION, strTemp))
                 strBuffer += Mid(HALF_KANA, loc, 1)
             ElseIf InStr(1, FULL_KATAKANA_DAKUON, strTemp) > 0 Then
                 'In FULL_KATAKANA_DAKUON
                 loc = CShort(InStr(1, FULL_KATAKANA_DAKUON, strTemp))
-                strBuffer += Mid(HALF_KANA_DAKUON, loc, 1)
+                strBuffer += Mid(HALF_KANA_DAKUON, loc * 2 - 1, 2)
             ElseIf strTemp = "＼" Then
                 strBuffer += "\"
             Else
@@ -343,7 +343,7 @@ Module modStringUtility
                 loc = CShort(InStr(1, HALF_KANA_DAKUON, strTemp))
                 strBuffer += Mid(FULL_KATAKANA_DAKUON, loc, 1)
             ElseIf strTemp = "＼" Then
-                strBuffer += "\"
+                strBuffer += strTemp
             Else
                 strBuffer += strTemp
             End If
@@ -419,7 +419,7 @@ Module modStringUtility
             ' can be longer than the input.
             If strTemp = "ヴ" Then
                 strBuffer += "う゛"
-            ElseIf InStr(1, FULL_KATAKANA, strTemp) > 0 Then
+            ElseIf InStr(1, FULL_KATAKANA, strTemp) > 0 And InStr(1, FULL_KATAKANA, strTemp) <= Len(FULL_HIRAGANA) Then
                 'In FULL_KATAKANA
                 loc = CShort(InStr(1, FULL_KATAKANA, strTemp))
                 strBuffer += Mid(FULL_HIRAGANA, loc, 1)
@@ -565,12 +565,13 @@ Module modStringUtility
                                    ByVal str_Renamed As String, _
                                    Optional ByVal err_Renamed As Short = 0 _
                                    ) As Short
+        Dim shtValue As Short
         '半角数字かどうかチェックする。
-        If IsNumber(str_Renamed) = True Then
-            ' IsNumber allows any number of digits, so a value above 32767 such as "40000" makes
-            ' CShort throw an OverflowException instead of returning err_Renamed. Leading zeros
+        If IsNumber(str_Renamed) = True AndAlso Short.TryParse(str_Renamed, shtValue) Then
+            ' IsNumber allows any number of digits; a value above 32767 such as "40000" does
+            ' not fit and returns err_Renamed. Leading zeros
             ' are dropped: "007" gives 7.
-            ToInteger = CShort(str_Renamed)
+            ToInteger = shtValue
             Exit Function
         End If
         ' Empty, Nothing, signed or non-digit text lands here. With the default of 0, a caller
@@ -878,7 +879,7 @@ Module modStringUtility
         str6 = "ﾟ"
         str7 = "-"
         str8 = " "
-        str9 = ALPHA
+        str9 = ALPHA_BIG
         str10 = NUMERIC
         k4 = Len(s)
 
@@ -896,7 +897,7 @@ Module modStringUtility
             '文字の種類をコード化する
             Select Case True
                 ' Class codes: 0 kana that take no mark, 1 kana that take ﾞ only, 2 the ﾊ row that
-                ' takes ﾞ or ﾟ, 3 ﾝ, 4 ﾞ, 5 ﾟ, 6 hyphen, 7 space, 8 ASCII letter, 9 digit, 10
+                ' takes ﾞ or ﾟ, 3 ﾝ, 4 ﾞ, 5 ﾟ, 6 hyphen, 7 space, 8 uppercase ASCII letter, 9 digit, 10
                 ' anything else, including small kana. ｳ sits in str2 so that ｳﾞ is accepted.
                 Case IsFound(str1, j)
                     k1 = 0
@@ -927,7 +928,7 @@ Module modStringUtility
 
             ' k is Boolean, and True compared with 0 takes this branch. With k True, letters,
             ' digits and class 10 are rejected. With k False, spaces and class 10 are rejected
-            ' while letters and digits pass.
+            ' while uppercase letters and digits pass.
             If k <> 0 Then
                 If (k1 = 8) Or (k1 = 9) Or (k1 = 10) Then
                     'エラーコード
@@ -1312,8 +1313,10 @@ Module modStringUtility
         ' second block of ranges, tried only when the first misses. An empty string skips the loop
         ' and returns True.
         Dim i As Short
+        Dim strAll As String = str_Renamed
 
-        For i = 1 To Len(str_Renamed)
+        For i = 1 To Len(strAll)
+            str_Renamed = Mid(strAll, i, 1)
             If Not ((Asc(str_Renamed) >= -32448 And Asc(str_Renamed) <= -32433) Or _
                     (Asc(str_Renamed) >= -32432 And Asc(str_Renamed) <= -32417) Or _
                     (Asc(str_Renamed) >= -32416 And Asc(str_Renamed) <= -32401) Or _
