@@ -113,9 +113,9 @@ Module modTimeUtility
         Dim wMM As String
         Dim wDD As String
 
-        wYY = String.Format("{0:D2}", yy)
-        wMM = String.Format("{0:D2}", mm)
-        wDD = String.Format("{0:D2}", dd)
+        wYY = (yy & "").PadLeft(2, "0"c)
+        wMM = (mm & "").PadLeft(2, "0"c)
+        wDD = (dd & "").PadLeft(2, "0"c)
 
         ' With no month and no day this is a fiscal-year label (年度). With only the day missing it
         ' is year and month.
