@@ -2788,8 +2788,8 @@ EX_EXIT:
                 If tipTitle.Length > 0 Then
                     ' 非表示時
                     If f_ToolTip = False Then
-                        ' Shown for 5000 ms, once per visit. f_ToolTip is cleared only when the
-                        ' pointer is over something that is not an input control.
+                        ' Shown for 5000 ms, once per visit. f_ToolTip is cleared when the
+                        ' pointer leaves a control or is over something that is not an input control.
                         ToolTip1.Show(tipTitle, ctrl, tipPos, 5000)
                         f_ToolTip = True
                     End If
@@ -2808,6 +2808,7 @@ EX_EXIT:
         ' Turning Active off and on hides a tip already shown and keeps the tooltip texts.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 
 End Class

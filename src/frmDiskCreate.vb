@@ -591,8 +591,8 @@ HadError:
         'ツールチップ表示位置
         Dim dspPoint As New Point(0, ctrl.Height)
 
-        ' f_ToolTip lets a tooltip show once per hover; it is cleared only when the pointer is
-        ' over something that is not an input control.
+        ' f_ToolTip lets a tooltip show once per hover; it is cleared when the pointer leaves a
+        ' control or is over something that is not an input control.
         Select Case True
             Case TypeOf ctrl Is TextBox, _
                 TypeOf ctrl Is ComboBox, _
@@ -619,6 +619,7 @@ HadError:
         ' Turning Active off and on hides a tooltip shown by Show when the pointer leaves.
         Me.ToolTip1.Active = False
         Me.ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 
 

@@ -419,8 +419,8 @@ ErrorHandler:
 
 			If tipString <> "" AndAlso tipString.Length > 0 Then
 
-				' f_ToolTip stops the tip being shown again on every move; it is cleared only when
-				' the pointer is over a control not in this list, including the bare form.
+				' f_ToolTip stops the tip being shown again on every move; it is cleared when
+				' the pointer leaves a control or is over a control not in this list, including the bare form.
 				If Not f_ToolTip Then
 					' 文字列の取得ができたら、マウスのすぐ下に表示
 					Me.ToolTip1.Show(tipString, parent, tipPosition, 5000)
@@ -437,6 +437,7 @@ ErrorHandler:
 		' Toggling Active hides a tip still showing without disabling later tips.
 		Me.ToolTip1.Active = False
 		Me.ToolTip1.Active = True
+		f_ToolTip = False
 	End Sub
 
 End Class

@@ -1154,6 +1154,7 @@ ExitHere:
         'フォーカスの無いコントロールでツールチップを消せる
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 
 

@@ -1052,6 +1052,7 @@ AddScreen_Error:
         ' Switching Active off and on hides any tooltip still showing when the pointer leaves.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 
 

@@ -615,9 +615,8 @@ L0:
             buf = Me.ToolTip1.GetToolTip(targetControl)
 
             If buf <> "" AndAlso buf.Length > 0 Then
-                ' A tip is shown once and not repeated until the pointer passes over something
-                ' that is not an input control. Moving straight from one text box to another shows
-                ' no new tip.
+                ' A tip is shown once and not repeated until the pointer leaves the control or passes
+                ' over something that is not an input control.
                 If f_ToolTip = False Then
                     ' ツールチップ表示
                     Me.ToolTip1.Show(buf, targetControl, pos, 5000)
@@ -633,11 +632,12 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Switching Active off and on hides any tip currently shown. f_ToolTip is left as it is.
+    ''' Switching Active off and on hides any tip currently shown. f_ToolTip is cleared as well.
     ''' </summary>
     Private Sub Control_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.ToolTip1.Active = False
         Me.ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 
     ''' <summary>

@@ -1380,8 +1380,8 @@ L1:
             tipTxt = ToolTip1.GetToolTip(ctlObj)
             If tipTxt <> "" AndAlso tipTxt.Length > 0 Then
                 ' f_ToolTip stops the tip from being shown again on every mouse move over the same
-                ' control. It is cleared once the pointer is over anything that is not an input
-                ' control.
+                ' control. It is cleared once the pointer leaves the control or is over anything that is not
+                ' an input control.
                 If f_ToolTip = False Then
                     ' The tip appears just below the control for 5000 ms.
                     ToolTip1.Show(tipTxt, ctlObj, tipPnt, 5000)
@@ -1397,6 +1397,7 @@ L1:
         ' Switching Active off and on hides a tip that is currently showing.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
     
 End Class

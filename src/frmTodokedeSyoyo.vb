@@ -851,8 +851,8 @@ ErrorHandler:
 
                If strTip <> "" AndAlso strTip.Length > 0 Then
                    ' f_ToolTip keeps every mouse move from calling Show again. Once a tip is
-                   ' shown, no other tip shows until the pointer passes over something that is
-                   ' not one of these input types. MouseLeave does not reset the flag.
+                   ' shown, no other tip shows until the pointer leaves the control or passes over
+                   ' something that is not one of these input types.
                    If Not f_ToolTip Then
                        ' ToolTip をコントロールの下に表示
                        ToolTip1.Show(strTip, ctlFocused, pos, 5000)
@@ -871,6 +871,7 @@ ErrorHandler:
            ' ToolTip usable.
            ToolTip1.Active = False
            ToolTip1.Active = True
+           f_ToolTip = False
        End Sub
 
 End Class

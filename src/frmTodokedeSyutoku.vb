@@ -1110,6 +1110,7 @@ ErrorHandler:
         ' Turning the ToolTip off and on hides any tooltip currently shown.
         ToolTip1.Active = False
         ToolTip1.Active = True
+        f_ToolTip = False
     End Sub
 
 End Class
