@@ -201,15 +201,18 @@ ErrorHandler:
         Dim a As Integer
         On Error GoTo ErrorHandler
 
-        ' The first and last entries of SelectedRows follow selection order, not row order. The
-        ' swap below makes fromNo the larger row number and toNo the smaller.
-        toNo = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
-        fromNo = msgMemberList.SelectedRows(0).Index + 1
-
-        If toNo > fromNo Then
-            toNo = msgMemberList.SelectedRows(0).Index + 1
-            fromNo = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
+        ' SelectedRows follows selection order, not row order, so every entry is scanned to make
+        ' fromNo the largest selected row number and toNo the smallest.
+        If msgMemberList.SelectedRows.Count = 0 Then
+            Call CallUserMsg("UC_NO_CHOICE_RECORD")
+            Exit Sub
         End If
+        toNo = msgMemberList.SelectedRows(0).Index + 1
+        fromNo = toNo
+        For a = 1 To msgMemberList.SelectedRows.Count - 1
+            If msgMemberList.SelectedRows(a).Index + 1 < toNo Then toNo = msgMemberList.SelectedRows(a).Index + 1
+            If msgMemberList.SelectedRows(a).Index + 1 > fromNo Then fromNo = msgMemberList.SelectedRows(a).Index + 1
+        Next
 
         If toNo < 1 Then
             Call CallUserMsg("UC_NO_CHOICE_RECORD")

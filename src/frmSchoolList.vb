@@ -347,6 +347,10 @@ LABEL_SYS_ERR_VB:
 		' SelectedRows is not ordered by row index, since it follows the order of selection, so
 		' scan every selected row for the lowest and highest index to get current <= last (rows 3 to 7 selected
 		' upward still give current = 4, last = 8).
+		If msgSchoolList.SelectedRows.Count = 0 Then
+			Call CallUserMsg("UC_NO_CHOICE_RECORD", "", "", "")
+			Exit Sub
+		End If
 		current = msgSchoolList.SelectedRows.Item(0).Index + 1
 		last = current
 		For i = 1 To msgSchoolList.SelectedRows.Count - 1
