@@ -187,8 +187,17 @@ Friend Class clsHousyuArrayList
 	' ******************************************************************************
 	Public Sub Remove(ByVal recId As Integer)
 
+		Dim tmpList As New clsHousyuArrayList
+		Dim stored As clsHousyuRecord
+
 		'コレクション削除
 		recList.Remove(CStr(recId))
+		' Keys are renumbered "1" to count in the current order; record objects and IDs are kept.
+		For Each stored In recList
+			tmpList.AddList(stored)
+		Next stored
+		recList = tmpList.recList
+		serialNo = recList.Count
 	End Sub
 
 	' ******************************************************************************
@@ -205,9 +214,8 @@ Friend Class clsHousyuArrayList
 	Public Function Item(ByVal recId As Integer) As clsHousyuRecord
 
 		' Looks up by key string, not by position. Loops below that call Item(i) for i = 1 To
-		' count() rely on keys running 1..count without gaps. This holds while records are only
-		' added, or after OrderByMapping rebuilds the list. After Remove, the missing key makes
-		' such a loop raise an error.
+		' count() rely on keys running 1..count without gaps. OrderByMapping and Remove renumber
+		' the keys, so this holds.
 		Item = recList.Item(CStr(recId))
 	End Function
 

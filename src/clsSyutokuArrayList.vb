@@ -65,13 +65,18 @@ Friend Class clsSyutokuArrayList
     End Sub
 
     ''' <summary>
-    ''' rec.ID is an Integer, which Collection.Item treats as a 1-based position, not a key, so the
-    ''' right record is updated only while ID equals position. Fields are copied in first, then the
-    ''' key is recomputed, because SetRecord leaves primaryKey alone.
+    ''' The stored record is found by its ID, not by position or key. Fields are copied in first,
+    ''' then the key is recomputed, because SetRecord leaves primaryKey alone.
     ''' </summary>
     Public Sub Modify(ByVal rec As clsSyutokuRecord)
-        recList.Item(rec.ID).SetRecord(rec.GetRecord())
-        recList.Item(rec.ID).SetPrimaryKey()
+        Dim stored As clsSyutokuRecord
+        For Each stored In recList
+            If stored.ID = rec.ID Then
+                stored.SetRecord(rec.GetRecord())
+                stored.SetPrimaryKey()
+                Exit For
+            End If
+        Next
     End Sub
 
     Public Function count() As Integer
@@ -376,7 +381,7 @@ Friend Class clsSyutokuArrayList
                         ' from ToJYY, ToJMM and ToJDD.
                         rec.registGymd = date_etc.GetEra(Today) & ToJYY(Today) & ToJMM(Today) & ToJDD(Today)   '年月日
                         ' Writes back through the global list, not Me: Modify copies the fields to
-                        ' the record at position rec.ID there and recomputes its primary key.
+                        ' the record with rec.ID there and recomputes its primary key.
                         g_syutokuList.Modify(rec)
                         Exit For
                     End If
