@@ -175,22 +175,28 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub DeletingANotificationRemovesItFromTheSavedTable()
-        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ﾊﾅｺ"), TestTables.SyutokuLine("13B0001", "ﾃｽﾄ ｼﾞﾛｳ")})
+    Public Sub DeletingNotificationsRemovesEverySelectedRowAndNoSelectionIsRefused()
+        TestTables.ResetTables({TestTables.SchoolLine("13B0001", "1")}, {"ﾃｽﾄ ｲﾁ", "ﾃｽﾄ ﾆ", "ﾃｽﾄ ｻﾝ", "ﾃｽﾄ ﾖﾝ"}.Select(Function(kana) TestTables.SyutokuLine("13B0001", kana)).ToArray())
         TestTables.LoadAsMain()
         Dim list As frmTodokedeList = My.Forms.frmTodokedeList
         Dim answered As List(Of String) = Run(list,
             Sub() TestTables.ListNotifications(list, 0, TestTables.FirstOfThisMonth),
             Sub()
                 list.msgMemberList.ClearSelection()
+                list.cmdDelete.PerformClick()
+            End Sub,
+            Sub()
+                ' 真ん中、下、上の順に選ぶ
                 list.msgMemberList.Rows(1).Selected = True
+                list.msgMemberList.Rows(3).Selected = True
+                list.msgMemberList.Rows(0).Selected = True
                 list.cmdDelete.PerformClick()
             End Sub,
             Sub() list.cmdSaveEnd.PerformClick())
 
-        Assert.DoesNotContain(answered, Function(a) a.StartsWith("error:"))
-        Dim saved As String() = Table("SyutokuTable.dat")
-        Assert.Single(saved)
+        ' 選択なしの知らせ、削除の確認、削除の知らせ、保存の確認
+        Assert.Equal("注意|注意|情報|問い合わせ", String.Join("|", answered))
+        Assert.Single(Table("SyutokuTable.dat"))
     End Sub
 
 End Class
