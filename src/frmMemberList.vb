@@ -131,6 +131,10 @@ ErrorHandler:
 
         ' Row indexes are 0-based and list items are 1-based, hence the +1. A selection that
         ' differs in its first and last entry counts as several records and is refused.
+        If msgMemberList.SelectedRows.Count = 0 Then
+            Call CallUserMsg("UC_NO_CHOICE_RECORD")
+            Exit Sub
+        End If
         fromNo = msgMemberList.SelectedRows(0).Index + 1
         toNo = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
 

@@ -229,6 +229,10 @@ LABEL_SYS_ERR_VB:
 		Dim current As Integer
 		Dim last As Integer
 		' Grid row indexes start at 0 and m_screenList positions start at 1, so add 1.
+		If msgSchoolList.SelectedRows.Count = 0 Then
+			Call CallUserMsg("UC_NO_CHOICE_RECORD", "", "", "")
+			Exit Sub
+		End If
 		current = msgSchoolList.SelectedRows.Item(0).Index + 1
 		last = msgSchoolList.SelectedRows.Item(msgSchoolList.SelectedRows.Count - 1).Index + 1
 		
