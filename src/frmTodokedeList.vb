@@ -297,11 +297,7 @@ err_Renamed:
         selectToIndex = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
         selectFromIndex = msgMemberList.SelectedRows(0).Index + 1
 
-        '開始と終了が逆だったときの対応
-        If selectToIndex > selectFromIndex Then
-            selectToIndex = msgMemberList.SelectedRows(0).Index + 1
-            selectFromIndex = msgMemberList.SelectedRows(msgMemberList.SelectedRows.Count - 1).Index + 1
-        End If
+        '開始と終了が逆だったときの対応（選択順なので、すべての選択行から最小と最大を取る）
         For i = 0 To msgMemberList.SelectedRows.Count - 1
             If msgMemberList.SelectedRows(i).Index + 1 < selectToIndex Then selectToIndex = msgMemberList.SelectedRows(i).Index + 1
             If msgMemberList.SelectedRows(i).Index + 1 > selectFromIndex Then selectFromIndex = msgMemberList.SelectedRows(i).Index + 1

@@ -342,8 +342,6 @@ Module modStringUtility
                 'In HALF_KANA_DAKUON
                 loc = CShort(InStr(1, HALF_KANA_DAKUON, strTemp))
                 strBuffer += Mid(FULL_KATAKANA_DAKUON, loc, 1)
-            ElseIf strTemp = "＼" Then
-                strBuffer += strTemp
             Else
                 strBuffer += strTemp
             End If
