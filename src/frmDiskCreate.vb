@@ -97,10 +97,8 @@ ExitHandler:
         Exit Sub
 
 HadError:
-        Call CallSysErrMsg(Me.Name, "cmdCreate_Click", "重度のエラーが発生しました。")
-        Call AppQuit(Me)
-        ' Only errors 52 and 9999 jump to ExitHandler and reset the hourglass; any other number
-        ' leaves the sub without it, after AppQuit has already run.
+        ' Errors 52 and 9999 jump to ExitHandler, reset the hourglass and leave the screen open;
+        ' any other number shows the message and quits.
         Select Case Err.Number
             ' 継続可能エラー処理
             Case 52
@@ -109,6 +107,8 @@ HadError:
                 Resume ExitHandler
 
         End Select
+        Call CallSysErrMsg(Me.Name, "cmdCreate_Click", "重度のエラーが発生しました。")
+        Call AppQuit(Me)
 
     End Sub
 
