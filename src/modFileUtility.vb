@@ -492,10 +492,10 @@ catch_err:
 	'''************************************************************************
 	'''<NAME>GetUsedDiskSpace</NAME>
 	'''ドライブの使用量を取得
-	'''Public Function GetUsedDiskSpace(ByVal driveName As String) As Integer
+	'''Public Function GetUsedDiskSpace(ByVal driveName As String) As Long
 	''' <Param Name="driveName">ドライブ名称。</Param>
 	'''************************************************************************
-	Public Function GetUsedDiskSpace(ByVal driveName As String) As Integer
+	Public Function GetUsedDiskSpace(ByVal driveName As String) As Long
 		Dim lpszDrive As String
 		Dim lpSectorsPerCluster As Integer
 		Dim lpBytesPerSector As Integer
@@ -520,9 +520,8 @@ catch_err:
 		usedSpace = CDec(lpSectorsPerCluster) * lpBytesPerSector * lpNumberOfFreeClusters
 		totalSpace = CDec(lpSectorsPerCluster) * lpBytesPerSector * lpTotalNumberOfClusters
 
-		' Used bytes are total minus free. CInt raises an overflow error when either figure
-		' exceeds 2,147,483,647.
-		GetUsedDiskSpace = CInt(totalSpace) - CInt(usedSpace)
+		' Used bytes are total minus free, as a Long so that disks over 2 GB fit.
+		GetUsedDiskSpace = CLng(totalSpace) - CLng(usedSpace)
 
 	End Function
 

@@ -12,4 +12,18 @@ Public Class RuleTests
         Assert.False(IsLimitTodokedeNentuki("4", "30", "12"))
     End Sub
 
+    'ドライブの使用量：2GB を超えるディスクでもバイト数を返す
+    <Fact>
+    Public Sub UsedSpaceOfALargeDiskIsReturned()
+        Dim drive As String = IO.Path.Combine(Environment.CurrentDirectory, "F:")
+        IO.Directory.CreateDirectory(drive)
+        Try
+            Dim disk As New IO.DriveInfo(IO.Path.GetPathRoot(drive))
+            Dim used As Long = disk.TotalSize - disk.TotalFreeSpace
+            Assert.InRange(GetUsedDiskSpace("F"), used - 100000000, used + 100000000)
+        Finally
+            IO.Directory.Delete(drive)
+        End Try
+    End Sub
+
 End Class
