@@ -26,6 +26,11 @@ Module modReportControler
 
         ' エクセル起動
         OpenExcel(reportType)
+        ' 起動またはテンプレートのオープンに失敗した場合は、メッセージ表示済みなので終了
+        If xlApp Is Nothing Then
+            modFormControler.ResetHourGlass()
+            Exit Sub
+        End If
 
         ' An empty reportType means the cover letter, filled from the template. Any other value is
         ' a list report built on a new blank workbook.
@@ -63,6 +68,13 @@ Module modReportControler
         If IsNullStr(reportType) Then
             ' 送付状テンプレートをオープン
             xlBook = xlApp.Workbooks.Open(My.Application.Info.DirectoryPath & "\template\送付状.xls")
+            ' 開けない場合はエクセルを終了する
+            If Err.Number <> 0 Then
+                Call CallUserMsg("UC_FILE_IS_NOT_OPEN", My.Application.Info.DirectoryPath & "\template\送付状.xls", "", "")
+                xlApp.Quit()
+                xlApp = Nothing
+                Exit Sub
+            End If
         Else
             ' BOOK追加
             xlBook = xlApp.Workbooks().Add()
@@ -246,8 +258,8 @@ Module modReportControler
                 ' 上書き確認
                 .OverwritePrompt = True
 
-                ' Any error from the dialog or the save jumps to Cancel, and the sub ends without
-                ' saving.
+                ' Any error from the dialog or the save jumps to Cancel, which tells the user
+                ' that the file was not written.
                 On Error GoTo Cancel
                 ' ダイアログを表示する
                 If .ShowDialog() = DialogResult.OK Then
@@ -257,8 +269,11 @@ Module modReportControler
                 End If
             End With
         End If
+        Exit Sub
 
 Cancel:
+        ' 保存に失敗した場合
+        Call CallUserMsg("UC_CAN'T_DISK_WRITE", g_saveDialog.FileName, "", "")
 
     End Sub
 
@@ -478,8 +493,11 @@ Cancel:
                 End If
             End With
         End If
+        Exit Sub
 
 Cancel:
+        ' 保存に失敗した場合
+        Call CallUserMsg("UC_CAN'T_DISK_WRITE", g_saveDialog.FileName, "", "")
 
     End Sub
 

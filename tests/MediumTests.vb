@@ -135,24 +135,42 @@ Public Class MediumTests
         File.Copy(Path.Combine(m_outDir, "SYUTOKU.CSV"), Path.Combine(m_drive, "SYUTOKU.CSV"))
         Dim letterDir As String = Path.Combine(m_outDir, "letter")
         Directory.CreateDirectory(letterDir)
-        Dim check As frmDiskCheck = My.Forms.frmDiskCheck
-        Using owner As New frmMain, answers As New Dialogs
-            answers.SaveFolder = letterDir
-            owner.Show()
-            answers.Steps.Enqueue(Sub()
-                                      check.cboDrive.SelectedIndex = check.cboDrive.FindString("E")
-                                      check.cmdCheck.PerformClick()
-                                  End Sub)
-            answers.Steps.Enqueue(Sub() check.cmdSend.PerformClick())
-            answers.Steps.Enqueue(Sub() My.Forms.frmDiskCreate.cmdCreate.PerformClick())
-            answers.Steps.Enqueue(Sub()
-                                      If Not My.Forms.frmDiskCreate.IsDisposed AndAlso My.Forms.frmDiskCreate.Visible Then My.Forms.frmDiskCreate.cmdClose.PerformClick()
-                                  End Sub)
-            answers.Steps.Enqueue(Sub() check.cmdClose.PerformClick())
-            Forward(check, owner)
-            owner.Hide()
-        End Using
+        'チェック → 送付状 → 作成 を行い、saveFolder に保存する。答えたメッセージを返す
+        Dim printLetter As Func(Of String, List(Of String)) =
+            Function(saveFolder)
+                Dim check As frmDiskCheck = My.Forms.frmDiskCheck
+                Using owner As New frmMain, answers As New Dialogs
+                    answers.SaveFolder = saveFolder
+                    owner.Show()
+                    answers.Steps.Enqueue(Sub()
+                                              check.cboDrive.SelectedIndex = check.cboDrive.FindString("E")
+                                              check.cmdCheck.PerformClick()
+                                          End Sub)
+                    answers.Steps.Enqueue(Sub() check.cmdSend.PerformClick())
+                    answers.Steps.Enqueue(Sub() My.Forms.frmDiskCreate.cmdCreate.PerformClick())
+                    answers.Steps.Enqueue(Sub()
+                                              If Not My.Forms.frmDiskCreate.IsDisposed AndAlso My.Forms.frmDiskCreate.Visible Then My.Forms.frmDiskCreate.cmdClose.PerformClick()
+                                          End Sub)
+                    answers.Steps.Enqueue(Sub() check.cmdClose.PerformClick())
+                    Forward(check, owner)
+                    owner.Hide()
+                    Return answers.Answered
+                End Using
+            End Function
 
+        ' 開けない雛形と書き込めない場所：どちらも知らせて、画面に戻る
+        Dim template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "template", "送付状.xls")
+        Dim templateBytes As Byte() = File.ReadAllBytes(template)
+        File.WriteAllText(template, "not a workbook")
+        Try
+            Assert.Contains("注意", printLetter(letterDir))
+        Finally
+            File.WriteAllBytes(template, templateBytes)
+        End Try
+        Assert.Contains("注意", printLetter("/sys"))
+        Assert.Empty(Directory.GetFiles(letterDir))
+
+        Assert.DoesNotContain("注意", printLetter(letterDir))
         Dim files As String() = Directory.GetFiles(letterDir, "*.xls")
         Assert.Single(files)
         Dim sheet As NPOI.SS.UserModel.ISheet

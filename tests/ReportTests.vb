@@ -12,18 +12,23 @@ Public Class ReportTests
         Directory.CreateDirectory(m_outDir)
     End Sub
 
-    '画面を開き、印刷してから閉じる。保存された帳票の Sheet1 を返す
-    Private Function PrintFrom(screen As Form, prepare As Action, print As Button, close As Button, ByRef answered As List(Of String)) As ISheet
+    '画面を開き、印刷して saveFolder に保存してから閉じる。答えたメッセージを返す
+    Private Function PrintAndClose(screen As Form, prepare As Action, print As Button, close As Button, saveFolder As String) As List(Of String)
         Using owner As New frmMain, answers As New Dialogs
-            answers.SaveFolder = m_outDir
+            answers.SaveFolder = saveFolder
             owner.Show()
             If prepare IsNot Nothing Then answers.Steps.Enqueue(prepare)
             answers.Steps.Enqueue(Sub() print.PerformClick())
             answers.Steps.Enqueue(Sub() close.PerformClick())
             Forward(screen, owner)
             owner.Hide()
-            answered = answers.Answered
+            Return answers.Answered
         End Using
+    End Function
+
+    '保存された帳票の Sheet1 を返す
+    Private Function PrintFrom(screen As Form, prepare As Action, print As Button, close As Button, ByRef answered As List(Of String)) As ISheet
+        answered = PrintAndClose(screen, prepare, print, close, m_outDir)
         Dim files As String() = Directory.GetFiles(m_outDir, "*.xls")
         Assert.Single(files)
         Using stream As New FileStream(files(0), FileMode.Open, FileAccess.Read)
@@ -53,6 +58,12 @@ Public Class ReportTests
         Assert.Equal("@", sheet.GetRow(1).GetCell(0).CellStyle.GetDataFormatString())
         Assert.Contains("代表校学校記号番号：13B0001", sheet.Header.Left)
         Assert.True(sheet.PrintSetup.Landscape)
+
+        ' 書き込めない場所には保存できず、そのことを知らせる
+        list = My.Forms.frmSchoolList
+        answered = PrintAndClose(list, Nothing, list.cmdPrint, list.cmdCancel, "/sys")
+        Assert.Contains("file:学校情報一覧.xls", answered)
+        Assert.Contains("注意", answered)
     End Sub
 
     <Fact>
